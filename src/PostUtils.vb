@@ -1,0 +1,77 @@
+Imports System.Web
+Imports System.Xml.XPath
+Imports System.IO
+Imports System.Net
+Imports LanveTec.ENStandard
+
+Module PostUtils
+    ''' <summary>
+    ''' Posts pData as a form body and returns the whole response as text. The URL is the scheme,
+    ''' then "://", then host and target joined with nothing between them, so pTarget must carry its
+    ''' own leading slash.
+    ''' </summary>
+    Public Function CShttpRequest2(ByRef pMethod As Object, _
+                                       ByRef pHostName As Object, _
+                                       ByRef pTarget As Object, _
+                                       ByRef pUserAgent As Object, _
+                                       ByRef pData As Object, _
+                                       ByRef wsdlScheme As String) As String
+
+        Dim strWSDL As String
+        Dim st As String
+        Dim enc As System.Text.ASCIIEncoding
+        Dim myHttpWebRequest As HttpWebRequest
+        Dim myWebResponse As WebResponse
+        Dim byte1 As Byte()
+        Dim postStream As Stream
+        Dim myStreamReader As StreamReader
+
+        Dim receiveStream As Stream
+
+        strWSDL = wsdlScheme & "://" & pHostName & pTarget
+        enc = New System.Text.ASCIIEncoding
+        'Create a new HttpWebRequest object
+        myHttpWebRequest = CType(WebRequest.Create(strWSDL), HttpWebRequest)
+        myHttpWebRequest.Method = "POST"
+        myHttpWebRequest.ContentType = "application/x-www-form-urlencoded"
+        ' ASCII encoding turns any non-ASCII character into "?". Encode pData first, for example
+        ' with URLEncode, whose output is pure ASCII.
+        byte1 = enc.GetBytes(pData)
+        ' ContentLength must be set before GetRequestStream and must equal the bytes written, or
+        ' the request fails.
+        myHttpWebRequest.ContentLength = byte1.Length
+        'Create stream and write the data into it
+        postStream = myHttpWebRequest.GetRequestStream
+        postStream.Write(byte1, 0, byte1.Length)
+        ' Closing the stream ends the body. GetResponse then waits for the reply and throws
+        ' WebException for error statuses.
+        postStream.Close()
+        'Calling the web service and get the response
+        myWebResponse = myHttpWebRequest.GetResponse
+        'Getting the response to a text stream.
+        receiveStream = myWebResponse.GetResponseStream
+        'Create an instance of the Streamreader class to read the stream.
+        myStreamReader = New StreamReader(receiveStream, System.Text.Encoding.ASCII)
+        st = myStreamReader.ReadToEnd
+        myWebResponse.Close()
+        CShttpRequest2 = st
+    End Function
+
+    '--------------------------------------------------------------------------------
+    '   Name:      URLEncode
+    '
+    '   Purpose:    This function encodes the passed string to a usable
+    '               URL value.
+    '--------------------------------------------------------------------------------'
+    Public Function URLEncode(ByVal inputStr As String) As String
+        Dim Str As String
+
+        ' UrlEncode uses UTF-8, turns spaces into "+" and other reserved characters into %XX, so
+        ' "a b&c" becomes "a+b%26c".
+        Str = HttpUtility.UrlEncode(inputStr)
+        URLEncode = Str
+
+    End Function
+
+
+End Module
