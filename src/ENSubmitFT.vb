@@ -89,7 +89,7 @@ Public Class ENSubmitFT
         End Get
     End Property
 
-    Public Function Properties() As Boolean
+    Public Function Properties() As Boolean Implements IENCConfigurableAddin.Properties
         Using frmProp As New frmServiceRequestsProperties()
 
             With frmProp
@@ -1131,12 +1131,12 @@ Public Class ENSubmitFT
         End With
         Return True
     End Function
-    Public Sub Clicked(ByVal sender As Object, ByVal e As LanveTec.ENFramework.Client.ToolClickedEventArgs)
+    Public Sub Clicked(ByVal sender As Object, ByVal e As LanveTec.ENFramework.Client.ToolClickedEventArgs) Implements IENCommand.Clicked
         'Nothing needs to be done here.
 
     End Sub
 
-    Public Sub GetIsEnabled(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs)
+    Public Sub GetIsEnabled(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs) Implements IENCommand.GetIsEnabled
         Dim mUserGroup As String
         If CType(sender, LanveTec.ENFramework.Client.ISectionSetView).SelectedSection Is Nothing Then Return
         mSectionSetView = CType(sender, LanveTec.ENFramework.Client.ISectionSetView)
@@ -1178,15 +1178,15 @@ Public Class ENSubmitFT
         e.Response = isEnabled
     End Sub
 
-    Public Sub GetIsVisible(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs)
+    Public Sub GetIsVisible(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs) Implements IENCommand.GetIsVisible
         e.Response = True
     End Sub
 
-    Public Sub GetStyle(ByVal sender As Object, ByVal e As LanveTec.ENFramework.Client.ToolGetTypeEventArgs)
+    Public Sub GetStyle(ByVal sender As Object, ByVal e As LanveTec.ENFramework.Client.ToolGetTypeEventArgs) Implements IENCommand.GetStyle
         e.ToolType = LanveTec.ENFramework.Client.ToolType.Menu
     End Sub
 
-    Public Sub LoadMenus(ByVal sender As Object, ByVal e As LanveTec.ENFramework.Client.ToolMenuLoadEventArgs)
+    Public Sub LoadMenus(ByVal sender As Object, ByVal e As LanveTec.ENFramework.Client.ToolMenuLoadEventArgs) Implements IENCommand.LoadMenus
         If CType(sender, LanveTec.ENFramework.Client.ISectionSetView).SelectedSection Is Nothing Then Return
         mSectionSetView = CType(sender, LanveTec.ENFramework.Client.ISectionSetView)
 
@@ -1228,7 +1228,7 @@ Public Class ENSubmitFT
         End If
     End Sub
 
-    Public Sub MenuClicked(ByVal sender As Object, ByVal e As ToolMenuItemClickedEventArgs)
+    Public Sub MenuClicked(ByVal sender As Object, ByVal e As ToolMenuItemClickedEventArgs) Implements IENCommand.MenuClicked
         Dim result As Xml.XmlDocument
         Dim xResponseDoc As Xml.XmlElement
         Dim url As String
