@@ -111,7 +111,8 @@ Namespace LanveTec.ENStandard.Grid
             Me.Value = value
             If TypeOf PropertyType Is DateTimePropertyType Then
                 Dim parsed As DateTime
-                DateValue = If(DateTime.TryParse(value, parsed), New DataTypes.BiasedDate(parsed, DateValue?.Bias), Nothing)
+                Dim bias As Integer = If(DateValue Is Nothing, 0, DateValue.Bias)
+                DateValue = If(DateTime.TryParse(value, parsed), New DataTypes.BiasedDate(parsed, bias), Nothing)
             End If
         End Sub
     End Class

@@ -29,8 +29,8 @@ Public Class Server
             Dim context As HttpListenerContext
             Try
                 context = mListener.GetContext()
-            Catch ex As Exception When Not mListener.IsListening OrElse TypeOf ex Is ObjectDisposedException
-                Return
+            Catch ex As Exception When TypeOf ex Is HttpListenerException OrElse TypeOf ex Is ObjectDisposedException
+                Return ' closed by Stop
             End Try
             Threading.ThreadPool.QueueUserWorkItem(Sub() Answer(context))
         Loop
