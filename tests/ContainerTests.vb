@@ -34,4 +34,141 @@ Public Class ContainerTests
         Assert.Equal("Keep away from light & air.", container.Fields("inv_containers.Container_Comments"))
     End Sub
 
+    <Fact>
+    Public Sub UpdateContainerSendsTheChangedAmount()
+        Dim notebook = mInventory.Notebook()
+        Create(notebook)
+        Prop(notebook, "Amount").SetCellValue("40")
+        Dim barcode As String = Prop(notebook, "Barcode").Value
+        Dim shown = Messages(Sub() notebook.ClickTool("update_batch"))
+
+        Assert.Equal("Update Container: Container with barcode (" & barcode & ") successfully updated.", Assert.Single(shown))
+        Assert.Equal("40 mL", mInventory.Data.FindContainer(barcode).Fields("inv_containers.Qty_Initial"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateOfAnUnknownBarcodeShowsTheServersError()
+        Dim notebook = mInventory.Notebook(Sub(d) SetProperty(d, "Barcode", "C9999"))
+        notebook.ToolMenu()
+        Dim shown = Messages(Sub() notebook.ClickTool("update_batch"))
+        Assert.Equal("Update Container: Unknown container barcode: C9999", Assert.Single(shown))
+    End Sub
+
+    <Fact>
+    Public Sub PrintBarcodeOpensTheLabelOfTheSectionsContainer()
+        Dim notebook = mInventory.Notebook()
+        Create(notebook)
+        Dim opened As New List(Of Form)
+        WithDialogs(Sub() notebook.ClickTool("print_barcode"), Sub(f)
+                                                                 opened.Add(f)
+                                                                 f.Close()
+                                                             End Sub)
+        Dim label = Assert.Single(opened)
+        Assert.Equal("frmBrowserContainer", label.Name)
+        Assert.EndsWith("/ChemInv/GUI/printlabel.asp?Source=eln", Hidden(label, "mPageUrl"))
+        Assert.Equal("csusername=chemist&csuserid=secret&ShowInList=containers&ContainerID=1", Hidden(label, "mSessionId"))
+        Assert.Contains(notebook.Connection.Log, Function(l) l.StartsWith("Calling SoapClient.FetchContainerIDViaBarcode; Barcode: " & Prop(notebook, "Barcode").Value))
+    End Sub
+
+    <Theory>
+    <InlineData("regexpr_Container__Period__Amount", "^[0-9]+$", "Amount", "a lot")>
+    <InlineData("regexpr_Container__Period__Location", Nothing, "Location", "")>
+    Public Sub AFailedValidationShowsItsMessageAndSendsNothing(ByVal expression As String, ByVal pattern As String, ByVal propertyName As String, ByVal value As String)
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               SetConfig(d, expression, pattern)
+                                               SetConfig(d, "message_Container__Period__" & propertyName, propertyName & " is not right.")
+                                               SetProperty(d, propertyName, value)
+                                           End Sub)
+        Assert.Equal("Validation: " & propertyName & " is not right." & vbCr, Assert.Single(Create(notebook)))
+        Assert.Empty(mInventory.Data.Containers)
+    End Sub
+
+    <Fact>
+    Public Sub AnAmountOverTheContainerSizeIsRefused()
+        Dim notebook = mInventory.Notebook(Sub(d) SetProperty(d, "Amount", "250"))
+        Assert.Equal("Inventory integration: Sorry, can not proceed - Amount cannot exceed container size.", Assert.Single(Create(notebook)))
+        Assert.Empty(mInventory.Data.Containers)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyWsdlPathIsAnError()
+        Dim notebook = mInventory.Notebook(Sub(d) SetConfig(d, "wsdl_path", ""))
+        Assert.StartsWith("Inventory integration: Sorry, can not proceed - ", Assert.Single(Create(notebook)))
+        Assert.Empty(mInventory.Data.Containers)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPasswordIsAnUnrecognizedResponse()
+        Dim notebook = mInventory.Notebook(Sub(d) SetConfig(d, "password", "guess"))
+        Assert.Equal("INV Registration: Unrecognized response from server. Please contact system administrator ", Assert.Single(Create(notebook)))
+        Assert.Empty(mInventory.Data.Containers)
+    End Sub
+
+    <Fact>
+    Public Sub ACompoundTheServerHoldsIsUsedAgain()
+        Dim notebook = mInventory.Notebook(Sub(d) SetProperty(d, "CAS", "67-64-1"))
+        Dim compounds As Integer = mInventory.Data.Compounds.Count
+        Assert.Empty(Create(notebook))
+        Assert.Equal(compounds, mInventory.Data.Compounds.Count)
+        Assert.Equal("1", Prop(notebook, "Compound ID").Value)
+        Assert.Equal(1, Assert.Single(mInventory.Data.Containers).CompoundId)
+    End Sub
+
+    <Fact>
+    Public Sub SeveralDuplicatesOpenTheBrowserAndCancelWritesNothing()
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               SetProperty(d, "Substance Name", "Ethanol")
+                                               SetProperty(d, "CAS", "")
+                                           End Sub)
+        Dim opened As New List(Of Form)
+        notebook.ToolMenu()
+        WithDialogs(Sub() notebook.ClickTool("register_structure"), Sub(f)
+                                                                       opened.Add(f)
+                                                                       Find(Of Button)(f, "cmdCancel").PerformClick()
+                                                                   End Sub)
+        Dim browser = Assert.Single(opened)
+        Assert.EndsWith("/ChemInv/GUI/CreateSubstance3.asp", Hidden(browser, "mPageUrl"))
+        Assert.StartsWith("CSUserName=chemist&CSUserID=secret&", Hidden(browser, "mSessionId"))
+        Assert.Empty(mInventory.Data.Containers)
+        Assert.Equal("", Prop(notebook, "Barcode").Value)
+    End Sub
+
+    <Fact>
+    Public Sub MappedRegAndBatchNumbersSkipTheCompoundSearch()
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               SetConfig(d, "Form_Property8", "Container.Compound ID")
+                                               SetConfig(d, "Temp_Strucs_Field8", "inv_containers.Reg_ID_FK")
+                                               SetConfig(d, "Temp_Strucs_Field5", "inv_containers.Batch_Number_FK")
+                                               SetConfig(d, "reg_form_proplist_regnumber_prop", "")
+                                               SetConfig(d, "Max_Form_Properties", "8")
+                                               SetProperty(d, "Compound ID", "1")
+                                           End Sub)
+        Dim compounds As Integer = mInventory.Data.Compounds.Count
+        Assert.Empty(Create(notebook))
+        Assert.Equal(compounds, mInventory.Data.Compounds.Count)
+        Assert.Equal("1", Assert.Single(mInventory.Data.Containers).Fields("inv_containers.Reg_ID_FK"))
+        Assert.DoesNotContain(notebook.Connection.Log, Function(l) l.Contains("CreateSubstance3"))
+    End Sub
+
+    <Fact>
+    Public Sub FieldValuesAreFormattedForTheServer()
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               SetProperty(d, "Substance Name", "Salt & pepper")
+                                               SetProperty(d, "Location", "Cabinet 3 & 4")
+                                               SetProperty(d, "Amount", "12500")
+                                               SetProperty(d, "Container Size", "20000.5")
+                                               d.SelectSingleNode("//property[@name='Expires']/@bias").Value = "-90"
+                                           End Sub)
+        Assert.Empty(Create(notebook))
+        Dim sent As String = notebook.Connection.Log.First(Function(l) l.StartsWith("Calling SoapClient.CreateContainer;"))
+        Assert.Contains("inv_containers.substance_name=Salt & pepper&&", sent)
+        Assert.Contains("inv_containers.Qty_Initial=12500 mL&&inv_containers.Qty_Max=20000.50 mL&&", sent)
+        Assert.Contains("inv_containers.Location_ID_FK=Cabinet 3 \& 4&&", sent)
+        Assert.Contains("inv_containers.Date_Expires=2027-06-30 07:30:00Z&&", sent)
+    End Sub
+
+    Private Shared Function Hidden(ByVal form As Form, ByVal field As String) As String
+        Return CStr(form.GetType().GetField(field, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
+    End Function
+
 End Class
