@@ -413,7 +413,7 @@ PROC_EXIT:
 			'get Message
 			
 			X.SetAttribute("UpdateBatchMessage", .txtMessage.Text)
-			X.SetAttribute("UpdateBatchPrompt", .ChkPromptForMessage.Text)
+			X.SetAttribute("UpdateBatchPrompt", CInt(.ChkPromptForMessage.CheckState))
 			X.SetAttribute("ChangeStateName", .txtStateName.Text)
 			X.SetAttribute("UserGroup", .txtGroupName.Text)
 			

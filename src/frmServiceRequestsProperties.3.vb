@@ -102,7 +102,7 @@ Partial Friend Class frmServiceRequestsProperties
             End If
 
             txtStateName.Text = NonNullString(mConfigXml.GetAttribute("ChangeStateName"))
-            txtGroupName.Text = NonNullString(mConfigXml.GetAttribute("GroupName"))
+            txtGroupName.Text = NonNullString(mConfigXml.GetAttribute("UserGroup"))
 
             ' The grid must be filled before the attribute matching below, because matching reads
             ' column 4 of each row.
