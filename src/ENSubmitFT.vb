@@ -646,7 +646,7 @@ Public Class ENSubmitFT
         sanctionedname = Replace(sanctionedname, "__Plus__", "+")                '   "   _+"
         sanctionedname = Replace(sanctionedname, "__Equal__", "=")               '   "   _="
         sanctionedname = Replace(sanctionedname, "__Pipe__", "" & Chr(124))       '   "   _" & chr(124)
-        sanctionedname = Replace(sanctionedname, "__BackSlash__", "\")           '   "   _\"
+        sanctionedname = Replace(sanctionedname, "__BarchSlash__", "\")          '   "   _\"
         sanctionedname = Replace(sanctionedname, "__Period__", ".")              '   "   _."
         sanctionedname = Replace(sanctionedname, "__Comma__", ",")               '   "   _,"
         sanctionedname = Replace(sanctionedname, "__ForwardSlash__", "/")        '   "   _/"

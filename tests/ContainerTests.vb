@@ -84,6 +84,17 @@ Public Class ContainerTests
     End Sub
 
     <Fact>
+    Public Sub AValidatedPropertyNameMayHoldABackslash()
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               Dim lot As XmlElement = d.CreateElement("property")
+                                               lot.SetAttribute("name", "Lot\No")
+                                               d.SelectSingleNode("/notebook/section/propertylist").AppendChild(lot)
+                                               SetConfig(d, "message_Container__Period__Lot__BarchSlash__No", "A lot number is needed.")
+                                           End Sub)
+        Assert.Equal("Validation: A lot number is needed." & vbCr, Assert.Single(Create(notebook)))
+    End Sub
+
+    <Fact>
     Public Sub AnAmountOverTheContainerSizeIsRefused()
         Dim notebook = mInventory.Notebook(Sub(d) SetProperty(d, "Amount", "250"))
         Assert.Equal("Inventory integration: Sorry, can not proceed - Amount cannot exceed container size.", Assert.Single(Create(notebook)))
