@@ -103,6 +103,9 @@ Public Class MainForm
 
     Private Sub ConfigureTool()
         mStatus.Text = If(mNotebook.Configure(), "The new configuration is saved in the notebook file.", "Configuration unchanged.")
+        ' The dialog ends by hiding itself; under Mono that leaves this window disabled.
+        Enabled = False
+        Enabled = True
     End Sub
 
     Private Sub Save()
