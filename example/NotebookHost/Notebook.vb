@@ -133,11 +133,7 @@ Public Class Notebook
             Next
         Next
         Dim addin As XmlElement = CType(root.SelectSingleNode("addin[@name='ENSubmitFT']"), XmlElement)
-        If addin Is Nothing Then
-            addin = Document.CreateElement("addin")
-            addin.SetAttribute("name", "ENSubmitFT")
-            root.AppendChild(addin)
-        End If
+        If addin Is Nothing Then addin = CType(root.AppendChild(Document.CreateElement("addin")), XmlElement)
         addin.RemoveAll()
         addin.SetAttribute("name", "ENSubmitFT")
         addin.AppendChild(Document.ImportNode(Tool.ConfigXmlElement, True))
