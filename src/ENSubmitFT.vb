@@ -423,23 +423,24 @@ Public Class ENSubmitFT
             If Len(mRegMappings(x, 0, 0)) > 0 Then
                 If UBound(strary) <> 0 Then
                     If mSectionSetView.SelectedSection.SectionConfiguration.Fields.TryGet(strary(0), mField) Then
+                        If TypeOf mField.Tag Is PropertyListField Then
+                            propertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
+                            propertyInstances = propertyListCell.PropertyInstances
+                            If Not propertyInstances Is Nothing Then mRegMappings(x, 1, 0) = propertyInstances.Item(strary(1)).Value
 
-                        propertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
-                        propertyInstances = propertyListCell.PropertyInstances
-                        If Not propertyInstances Is Nothing Then mRegMappings(x, 1, 0) = propertyInstances.Item(strary(1)).Value
+                        ElseIf TypeOf mField.Tag Is TableField Then
+                            tableCell = CType(mSectionSetView.SelectedSection.SectionCells(mField).Tag, TableSectionCell)
+                            tableProperty = tableCell.TableProperties(New LanveTec.ENFramework.Key(strary(1)))
+                            If Not tableProperty Is Nothing Then
+                                If tableCell.Rows.Count = 1 Then
 
-                    Else
-                        tableCell = CType(mSectionSetView.SelectedSection.SectionCells(mField).Tag, TableSectionCell)
-                        tableProperty = tableCell.TableProperties(New LanveTec.ENFramework.Key(strary(1)))
-                        If Not tableProperty Is Nothing Then
-                            If tableCell.Rows.Count = 1 Then
-
-                                tableRow = tableCell.TableRows(0)
-                                tableCel = CType(tableRow.TableCells(tableProperty), TableCell)
-                                mRegMappings(x, 1, 0) = CType(tableCel, LanveTec.ENStandard.Grid.GridValue).Value
+                                    tableRow = tableCell.TableRows(0)
+                                    tableCel = CType(tableRow.TableCells(tableProperty), TableCell)
+                                    mRegMappings(x, 1, 0) = CType(tableCel, LanveTec.ENStandard.Grid.GridValue).Value
+                                End If
                             End If
-                        End If
 
+                        End If
                     End If
                 Else
                     If mSectionSetView.SelectedSection.SectionConfiguration.Fields.TryGet(mRegMappings(x, 0, 0), mField) Then
@@ -821,7 +822,7 @@ Public Class ENSubmitFT
                                                     value = String.Format("{0:u}", dtvalue1)
                                                 ElseIf TypeOf CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).PropertyType Is NumericPropertyType Then
                                                     Dim number As String = CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value.ToString()
-                                                    Double.TryParse(number.Trim(CChar(CType(propertyInstance, DataGridCell).PropertyUnits)), numericValue)
+                                                    Double.TryParse(number.Trim((CType(propertyInstance, DataGridCell).PropertyUnits & "").ToCharArray()), numericValue)
                                                     numfmt = New CultureInfo("en-US", False).NumberFormat
                                                     numfmt.NumberGroupSizes = New Integer(0) {0}
                                                     If numericValue = CType(numericValue, Int32) Then
@@ -955,12 +956,12 @@ Public Class ENSubmitFT
 
                                             If mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.QTY_INITIAL") Then
                                                 Dim value As Double
-                                                If Double.TryParse(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value), value) Then quantityRequired = value
+                                                If Double.TryParse(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value).Trim((CType(propertyInstance, DataGridCell).PropertyUnits & "").ToCharArray()), value) Then quantityRequired = value
                                             End If
 
                                             If mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.QTY_MAX") Then
                                                 Dim value As Double
-                                                If Double.TryParse(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value), value) Then quantityAvailable = value
+                                                If Double.TryParse(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value).Trim((CType(propertyInstance, DataGridCell).PropertyUnits & "").ToCharArray()), value) Then quantityAvailable = value
                                             End If
 
                                             Exit For
@@ -1447,7 +1448,7 @@ Public Class ENSubmitFT
                                         UpdatePropListWithResults(RegFormPropList, BatchNumberPropName, xResponseDoc.InnerText.Trim)
 
                                         'Update the Reg Number.
-                                        UpdatePropListWithResults(RegFormPropList, RegNumberPropName, compoundId)
+                                        If Len(compoundId) > 0 Then UpdatePropListWithResults(RegFormPropList, RegNumberPropName, compoundId)
 
                                     End If
                                 End If
@@ -1647,17 +1648,17 @@ Public Class ENSubmitFT
                 regfields = ReverseString(regfields)
                 For i = 0 To UBound(array)
                     If InStr(UCase(array(i)), "INV_CONTAINERS.ACX_ID") > 0 Then
-                        search_ID = Split(array(i), "=")
+                        search_ID = Split(array(i), "=", 2)
                         If UBound(search_ID) = 1 Then
                             ACX_ID = search_ID(1)
                         End If
                     ElseIf InStr(UCase(array(i)), "INV_CONTAINERS.CAS") > 0 Then
-                        search_ID = Split(array(i), "=")
+                        search_ID = Split(array(i), "=", 2)
                         If UBound(search_ID) = 1 Then
                             CAS = search_ID(1)
                         End If
                     ElseIf InStr(UCase(array(i)), "INV_CONTAINERS.SUBSTANCE_NAME") > 0 Then
-                        search_ID = Split(array(i), "=")
+                        search_ID = Split(array(i), "=", 2)
                         If UBound(search_ID) = 1 Then
                             substance_name = search_ID(1)
                         End If
@@ -1665,26 +1666,26 @@ Public Class ENSubmitFT
                 Next
 
                 If struc = Nothing Or struc = String.Empty Then
-                    Theform = "CompoundID=0&ManageMode=&isEmptyStruc=&inv_compounds.Density=&inv_compounds.Substance_Name=" & substance_name & _
+                    Theform = "CompoundID=0&ManageMode=&isEmptyStruc=&inv_compounds.Density=&inv_compounds.Substance_Name=" & PostUtils.URLEncode(substance_name) & _
                     "&Substance_Name_orig=&inv_compounds.Structure.sstype=1&ExactSearchFields=inv_compounds.Structure" & _
                     "&add_order=inv_compounds&add_record_action=Duplicate_Search_No_Add" & _
                     "&commit_type=full_commit" & _
                     "&RelationalSearchFields=inv_compounds.Substance_Name%3B0%2Cinv_compounds.CAS%3B0%2Cinv_compounds.ACX_ID%3B0" & _
                     "%2Cinv_compounds.ALT_ID_1%3B0%2Cinv_compounds.ALT_ID_2%3B0%2Cinv_compounds.ALT_ID_3%3B0%2Cinv_compounds.ALT_ID_4%3B0" & _
                     "%2Cinv_compounds.ALT_ID_5%3B0%2Cinv_compounds.Conflicting_Fields" & _
-                    "&inline=&inv_compounds.CAS=" & CAS & _
-                    "&inv_compounds.ACX_ID=" & ACX_ID & _
+                    "&inline=&inv_compounds.CAS=" & PostUtils.URLEncode(CAS) & _
+                    "&inv_compounds.ACX_ID=" & PostUtils.URLEncode(ACX_ID) & _
                     "&return_location=&no_gui=true&action="
                 Else
-                    Theform = "CompoundID=0&ManageMode=&isEmptyStruc=&inv_compounds.Density=&inv_compounds.Substance_Name=" & substance_name & _
+                    Theform = "CompoundID=0&ManageMode=&isEmptyStruc=&inv_compounds.Density=&inv_compounds.Substance_Name=" & PostUtils.URLEncode(substance_name) & _
                     "&Substance_Name_orig=&inv_compounds.Structure=" & PostUtils.URLEncode(struc) & "&inv_compounds.Structure.sstype=1&ExactSearchFields=inv_compounds.Structure" & _
                     "&add_order=inv_compounds&add_record_action=Duplicate_Search_No_Add" & _
                     "&commit_type=full_commit" & _
                     "&RelationalSearchFields=inv_compounds.Substance_Name%3B0%2Cinv_compounds.CAS%3B0%2Cinv_compounds.ACX_ID%3B0" & _
                     "%2Cinv_compounds.ALT_ID_1%3B0%2Cinv_compounds.ALT_ID_2%3B0%2Cinv_compounds.ALT_ID_3%3B0%2Cinv_compounds.ALT_ID_4%3B0" & _
                     "%2Cinv_compounds.ALT_ID_5%3B0%2Cinv_compounds.Conflicting_Fields" & _
-                    "&inline=&inv_compounds.CAS=" & CAS & _
-                    "&inv_compounds.ACX_ID=" & ACX_ID & _
+                    "&inline=&inv_compounds.CAS=" & PostUtils.URLEncode(CAS) & _
+                    "&inv_compounds.ACX_ID=" & PostUtils.URLEncode(ACX_ID) & _
                     "&return_location=&no_gui=true&action="
                 End If
 

@@ -96,7 +96,11 @@ Public Class ContainerTests
 
     <Fact>
     Public Sub AnAmountOverTheContainerSizeIsRefused()
-        Dim notebook = mInventory.Notebook(Sub(d) SetProperty(d, "Amount", "250"))
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               SetConfig(d, "regexpr_Container__Period__Amount", Nothing)
+                                               SetProperty(d, "Amount", "250 mL")
+                                               SetProperty(d, "Container Size", "100 mL")
+                                           End Sub)
         Assert.Equal("Inventory integration: Sorry, can not proceed - Amount cannot exceed container size.", Assert.Single(Create(notebook)))
         Assert.Empty(mInventory.Data.Containers)
     End Sub
@@ -147,17 +151,23 @@ Public Class ContainerTests
     <Fact>
     Public Sub MappedRegAndBatchNumbersSkipTheCompoundSearch()
         Dim notebook = mInventory.Notebook(Sub(d)
-                                               SetConfig(d, "Form_Property8", "Container.Compound ID")
+                                               Dim regId As XmlElement = d.CreateElement("property")
+                                               regId.SetAttribute("name", "Reg ID")
+                                               regId.InnerText = "1"
+                                               d.SelectSingleNode("/notebook/section/propertylist").AppendChild(regId)
+                                               SetConfig(d, "Form_Property8", "Container.Reg ID")
                                                SetConfig(d, "Temp_Strucs_Field8", "inv_containers.Reg_ID_FK")
                                                SetConfig(d, "Temp_Strucs_Field5", "inv_containers.Batch_Number_FK")
-                                               SetConfig(d, "reg_form_proplist_regnumber_prop", "")
                                                SetConfig(d, "Max_Form_Properties", "8")
                                                SetProperty(d, "Compound ID", "1")
                                            End Sub)
         Dim compounds As Integer = mInventory.Data.Compounds.Count
         Assert.Empty(Create(notebook))
         Assert.Equal(compounds, mInventory.Data.Compounds.Count)
-        Assert.Equal("1", Assert.Single(mInventory.Data.Containers).Fields("inv_containers.Reg_ID_FK"))
+        Dim container = Assert.Single(mInventory.Data.Containers)
+        Assert.Equal("1", container.Fields("inv_containers.Reg_ID_FK"))
+        Assert.Equal(container.Barcode, Prop(notebook, "Barcode").Value)
+        Assert.Equal("1", Prop(notebook, "Compound ID").Value)
         Assert.DoesNotContain(notebook.Connection.Log, Function(l) l.Contains("CreateSubstance3"))
     End Sub
 
@@ -167,7 +177,7 @@ Public Class ContainerTests
                                                SetProperty(d, "Substance Name", "Salt & pepper")
                                                SetProperty(d, "Location", "Cabinet 3 & 4")
                                                SetProperty(d, "Amount", "12500")
-                                               SetProperty(d, "Container Size", "20000.5")
+                                               SetProperty(d, "Container Size", "20000.5 mL")
                                                d.SelectSingleNode("//property[@name='Expires']/@bias").Value = "-90"
                                            End Sub)
         Assert.Empty(Create(notebook))
@@ -176,6 +186,29 @@ Public Class ContainerTests
         Assert.Contains("inv_containers.Qty_Initial=12500 mL&&inv_containers.Qty_Max=20000.50 mL&&", sent)
         Assert.Contains("inv_containers.Location_ID_FK=Cabinet 3 \& 4&&", sent)
         Assert.Contains("inv_containers.Date_Expires=2027-06-30 07:30:00Z&&", sent)
+    End Sub
+
+    <Theory>
+    <InlineData("Vendor.Catalog No")>
+    <InlineData("Missing.Name")>
+    Public Sub AMappingToATableColumnOrAMissingFieldIsNoError(ByVal mapping As String)
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               d.SelectSingleNode("/notebook/section").InnerXml &= "<table name=""Vendor""><property name=""Catalog No"">V-17</property></table>"
+                                               SetConfig(d, "Form_Property8", mapping)
+                                               SetConfig(d, "Temp_Strucs_Field8", "inv_containers.Supplier_CatNum")
+                                               SetConfig(d, "Max_Form_Properties", "8")
+                                           End Sub)
+        Assert.Empty(Create(notebook))
+        Assert.Single(mInventory.Data.Containers)
+    End Sub
+
+    <Theory>
+    <InlineData("Salt & pepper")>
+    <InlineData("Buffer pH=7")>
+    Public Sub TheSubstanceNameReachesTheCompoundSearchWhole(ByVal name As String)
+        Dim notebook = mInventory.Notebook(Sub(d) SetProperty(d, "Substance Name", name))
+        Assert.Empty(Create(notebook))
+        Assert.Equal(name, mInventory.Data.Compounds.Last().SubstanceName)
     End Sub
 
     Private Shared Function Hidden(ByVal form As Form, ByVal field As String) As String
