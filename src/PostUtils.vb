@@ -48,12 +48,15 @@ Module PostUtils
         postStream.Close()
         'Calling the web service and get the response
         myWebResponse = myHttpWebRequest.GetResponse
-        'Getting the response to a text stream.
-        receiveStream = myWebResponse.GetResponseStream
-        'Create an instance of the Streamreader class to read the stream.
-        myStreamReader = New StreamReader(receiveStream, System.Text.Encoding.ASCII)
-        st = myStreamReader.ReadToEnd
-        myWebResponse.Close()
+        Try
+            'Getting the response to a text stream.
+            receiveStream = myWebResponse.GetResponseStream
+            'Create an instance of the Streamreader class to read the stream.
+            myStreamReader = New StreamReader(receiveStream, System.Text.Encoding.UTF8)
+            st = myStreamReader.ReadToEnd
+        Finally
+            myWebResponse.Close()
+        End Try
         CShttpRequest2 = st
     End Function
 

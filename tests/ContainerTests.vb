@@ -211,6 +211,21 @@ Public Class ContainerTests
         Assert.Equal(name, mInventory.Data.Compounds.Last().SubstanceName)
     End Sub
 
+    <Fact>
+    Public Sub TheDuplicateListIsReadAsUtf8()
+        Dim name As String = ChrW(&H3B1) & "-Pinene"
+        mInventory.Data.Compounds.Add(New InventoryServer.Compound With {.Id = 4, .SubstanceName = name, .Cas = "80-56-8"})
+        mInventory.Data.Compounds.Add(New InventoryServer.Compound With {.Id = 5, .SubstanceName = name, .Cas = "7785-70-8"})
+        Dim notebook = mInventory.Notebook(Sub(d)
+                                               SetProperty(d, "Substance Name", name)
+                                               SetProperty(d, "CAS", "")
+                                           End Sub)
+        notebook.ToolMenu()
+        WithDialogs(Sub() notebook.ClickTool("register_structure"), Sub(f) Find(Of Button)(f, "cmdCancel").PerformClick())
+        Dim answer As String = notebook.Connection.Log.Single(Function(l) l.StartsWith("Return from POST CreateSubstance3.asp; "))
+        Assert.Contains(name & " (CAS 80-56-8)", answer)
+    End Sub
+
     Private Shared Function Hidden(ByVal form As Form, ByVal field As String) As String
         Return CStr(form.GetType().GetField(field, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
     End Function
