@@ -9,8 +9,8 @@ Partial Friend Class frmServiceRequestsProperties
 #Region "Data Grid View Actions"
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
-        ' Only clicks in the checkbox column at index 0 are handled.
-        If e.ColumnIndex = 0 Then
+        ' Only clicks on a row's cell in the checkbox column at index 0 are handled, not on its header.
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
             With DataGridView1
                 ' CellContentClick fires before the checkbox commits its new state, so
                 ' EditedFormattedValue gives the state just clicked and Value would still give the

@@ -68,6 +68,17 @@ Public Class ConfigurationTests
     End Sub
 
     <Fact>
+    Public Sub ClickingTheCheckboxColumnsHeaderIsNoError()
+        Dim clicked As Exception = Nothing
+        Configure(mInventory.Notebook(), Sub(f)
+                                             ' .NET raises CellContentClick with row -1 for a header click; Mono raises none, so the handler is called as .NET calls it.
+                                             Dim handler = f.GetType().GetMethod("DataGridView1_CellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                             clicked = Record.Exception(Sub() handler.Invoke(f, {Find(Of DataGridView)(f, "DataGridView1"), New DataGridViewCellEventArgs(0, -1)}))
+                                         End Sub, "cmdCancel")
+        Assert.Null(clicked)
+    End Sub
+
+    <Fact>
     Public Sub GroupAndUpdateConfirmationSurviveReopening()
         Dim notebook = mInventory.Notebook(Sub(d)
                                                SetConfig(d, "UserGroup", "")
