@@ -53,7 +53,7 @@ Public Class ENSubmitFT
     End Property
     Friend ReadOnly Property RegStatus() As String
         Get
-            Return mSubID
+            Return mStatus
         End Get
     End Property
     Friend ReadOnly Property IsRegSent() As String
@@ -1173,7 +1173,7 @@ Public Class ENSubmitFT
                     isEnabled = False
                 End If
             Else
-                isEnabled = True
+                isEnabled = CType(CType(Host, ENFramework.IENConfigurationObject).Connection, LanveTec.ENFramework.Client.ENCConnection).IsConnected
             End If
         End If
         e.Response = isEnabled
