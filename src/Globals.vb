@@ -1,6 +1,6 @@
 Imports LanveTec.ENFramework
 
-Friend Module Globals_Renamed
+Friend Module Globals
 
     Public Enum BrowseDirection
         BROWSE_BACK
