@@ -63,14 +63,14 @@ Public Class ENSubmitFT
     End Property
     Private ReadOnly Property XMLAttributes(ByVal Src As System.Xml.XmlDocument, Optional ByVal Depth As String = "") As System.Xml.XmlNode
         Get
-            Dim App As Integer
+            Dim attributeCount As Integer
             Dim x As Integer
             'Copy the content of the node
             Dim ConfigureXmlElement As System.Xml.XmlElement = CType(ConfigXmlElement.Clone, System.Xml.XmlElement)
-            App = ConfigureXmlElement.Attributes.Count
+            attributeCount = ConfigureXmlElement.Attributes.Count
 
-            If App > 0 Then
-                For x = 0 To App - 1
+            If attributeCount > 0 Then
+                For x = 0 To attributeCount - 1
                     ConfigureXmlElement.SetAttribute(ConfigureXmlElement.Attributes.Item(x).Name, ConfigureXmlElement.Attributes.Item(x).Value)
                     If ConfigureXmlElement.Attributes.Item(x).Name = "WebServiceAddress" Then
                         mWebAddress = ConfigureXmlElement.Attributes.Item(x).Value
@@ -125,8 +125,8 @@ Public Class ENSubmitFT
     Private Function GetXMLFieldName(ByVal xmlDoc As Xml.XmlDocument, ByVal RegFormField As String, ByVal mSectionFieldName As String) As String
         Dim x As Integer
         Dim mXMLRegFormField As String = ""
-        Dim x5 As Integer = xmlDoc.DocumentElement.Attributes.Count
-        For x = 0 To x5 - 1
+        Dim attributeCount As Integer = xmlDoc.DocumentElement.Attributes.Count
+        For x = 0 To attributeCount - 1
             Dim attribute As Xml.XmlAttribute = xmlDoc.DocumentElement.Attributes.Item(x)
             Dim st As String = LCase(NonNull.NonNullString(attribute.Value))
             If (st <> "") Then
@@ -192,7 +192,7 @@ Public Class ENSubmitFT
         ' as well as the registration form proplist that designates the Registration
         ' Number and batch Number to be updated in the db table
         '================================================================
-        Dim AAanswer() As String
+        Dim parts() As String
         Dim textstr As String
         If regmethod = "UNIQUE_DEL_TEMP2" Then 'Unique Delete Temp Method
             If Left(str, 21) = "Duplicate Compound:  " Then
@@ -208,9 +208,9 @@ Public Class ENSubmitFT
                 Return "WARN"
             ElseIf Left(str, 29) = "Multiple Duplicates: temp_id=" Then
                 textstr = Replace(str, "Multiple Duplicates: temp_id=", "", 1, -1)
-                AAanswer = Split(textstr, "dup reg_id:")
-                If UBound(AAanswer) = 1 Then
-                    Return "TEMP_ID=" & AAanswer(0)
+                parts = Split(textstr, "dup reg_id:")
+                If UBound(parts) = 1 Then
+                    Return "TEMP_ID=" & parts(0)
                 Else
                     Throw New InvalidOperationException("Unrecognized response")
                 End If
@@ -231,9 +231,9 @@ Public Class ENSubmitFT
 
             If Left(str, 15) = "New Batch for: " Then
                 str = Replace(str, "New Batch for: ", "", 1, -1)
-                AAanswer = Split(str, ": Batch -")
-                If UBound(AAanswer) = 1 Then
-                    Return AAanswer(0) & "||||" & AAanswer(1)
+                parts = Split(str, ": Batch -")
+                If UBound(parts) = 1 Then
+                    Return parts(0) & "||||" & parts(1)
                 Else
                     Throw New InvalidOperationException("unrecognized response")
                 End If
@@ -246,8 +246,8 @@ Public Class ENSubmitFT
             If Left(str, 19) = "Duplicate- temp_id=" Then
                 If GetTempID Then
                     textstr = Replace(str, "Duplicate- temp_id=", "", 1, -1)
-                    AAanswer = Split(textstr, "-Reg Number:")
-                    Return AAanswer(0)
+                    parts = Split(textstr, "-Reg Number:")
+                    Return parts(0)
                 Else : Return "PROMPT"
                 End If
             ElseIf Len(str) < 12 Then
@@ -312,13 +312,13 @@ Public Class ENSubmitFT
         Return True
     End Function
     Private Sub GetValidationConfigProperties()
-        Dim App As Integer
+        Dim attributeCount As Integer
         Dim Max_Form_Properties As Long
         Dim propname As String
         Dim x As Integer, Rowx As Integer
         With Me.ConfigXmlElement
-            App = .Attributes.Count
-            If App > 0 Then
+            attributeCount = .Attributes.Count
+            If attributeCount > 0 Then
                 Rowx = 0
                 Max_Form_Properties = IIf(Val(NonNull.NonNullString(.GetAttribute("Max_Form_Properties"))) = 0, ENSubmitFT.kMaxFormProperties, Val(NonNull.NonNullString(.GetAttribute("Max_Form_Properties"))))
                 ReDim mCmpdCols(Max_Form_Properties, 1, 1)
@@ -357,12 +357,12 @@ Public Class ENSubmitFT
     Dim mBatchMappings(65, 1, 1) As String
     Public Const kMaxFormProperties As Long = 65
     Private Sub GetRegMappingConfigProperties()
-        Dim App As Integer
+        Dim attributeCount As Integer
         Dim Max_Form_Properties As Long
         Dim x As Integer, Rowx As Integer
         With Me.ConfigXmlElement
-            App = .Attributes.Count
-            If App > 0 Then
+            attributeCount = .Attributes.Count
+            If attributeCount > 0 Then
                 Rowx = 0
                 Max_Form_Properties = IIf(Val(NonNull.NonNullString(.GetAttribute("Max_Form_Properties"))) = 0, ENSubmitFT.kMaxFormProperties, Val(NonNull.NonNullString(.GetAttribute("Max_Form_Properties"))))
                 ReDim mRegMappings(Max_Form_Properties, 1, 1)
@@ -378,12 +378,12 @@ Public Class ENSubmitFT
         End With
     End Sub
     Private Sub GetBatchMappingConfigProperties()
-        Dim App As Integer
+        Dim attributeCount As Integer
         Dim Max_Form_Properties As Long
         Dim x As Integer, Rowx As Integer, n As Integer
         With Me.ConfigXmlElement
-            App = .Attributes.Count
-            If App > 0 Then
+            attributeCount = .Attributes.Count
+            If attributeCount > 0 Then
                 Rowx = 0
                 Max_Form_Properties = IIf(Val(NonNull.NonNullString(.GetAttribute("Max_BatchUpdate"))) = 0, ENSubmitFT.kMaxFormProperties, Val(NonNull.NonNullString(.GetAttribute("Max_BatchUpdate"))))
                 ReDim mBatchMappings(Max_Form_Properties, 1, 1)
@@ -542,8 +542,8 @@ Public Class ENSubmitFT
 
                 If TypeOf mfield.Tag Is ChemicalStructureField Then
                 ElseIf TypeOf mfield.Tag Is StyledTextField Then
-                    Dim stuText As StyledText = CType(mSection.SectionCells(mfield).Tag, StyledText)
-                    msDBFieldStr = msDBFieldStr & mfield.Name & "=" & stuText.Text & "&"
+                    Dim styledText As StyledText = CType(mSection.SectionCells(mfield).Tag, StyledText)
+                    msDBFieldStr = msDBFieldStr & mfield.Name & "=" & styledText.Text & "&"
                 ElseIf TypeOf mfield.Tag Is PropertyListField Then
                     For Each userProp As PropertyInstance In CType(mSection.SectionCells(mfield), PropertyInstances)
                         If userProp.Name <> TempidPropName And userProp.Name <> RegNumberPropName And userProp.Name <> BatchNumberPropName Then
@@ -798,7 +798,7 @@ Public Class ENSubmitFT
         Dim numericValue As Double
         Dim numfmt As NumberFormatInfo
         Dim tableProperty, tableProperty1 As TableProperty
-        Dim styledTextureField As StyledText
+        Dim styledText As StyledText
 
         For Each mField In mSection.SectionConfiguration.Fields
 
@@ -880,13 +880,13 @@ Public Class ENSubmitFT
                     End If
                 End If
             ElseIf TypeOf (mField.Tag) Is StyledTextField Then
-                styledTextureField = CType(mSection.SectionCells(mField).Tag, StyledText)
-                If Not styledTextureField Is Nothing AndAlso Not styledTextureField.Text Is Nothing AndAlso styledTextureField.Text.Length > 0 Then
+                styledText = CType(mSection.SectionCells(mField).Tag, StyledText)
+                If Not styledText Is Nothing AndAlso Not styledText.Text Is Nothing AndAlso styledText.Text.Length > 0 Then
 
                     For x = 0 To UBound(mRegMappings)
                         If Len(mRegMappings(x, 0, 0)) > 0 Then
                             If mRegMappings(x, 0, 0) = mField.Name Then
-                                mRegFieldValues = mRegFieldValues & mRegMappings(x, 1, 1) & "=" & styledTextureField.Text & "&&"
+                                mRegFieldValues = mRegFieldValues & mRegMappings(x, 1, 1) & "=" & styledText.Text & "&&"
                                 Exit For
                             End If
                         End If
@@ -1210,19 +1210,19 @@ Public Class ENSubmitFT
                 Dim BatchNumberPropertyCaption As String = NonNull.NonNullString(ConfigXmlElement.GetAttribute("reg_form_proplist_batchnumber_prop"))
                 Dim RegFormPropList As String = NonNull.NonNullString(ConfigXmlElement.GetAttribute("reg_form_proplist"))
                 Dim mField As IField = Nothing
-                Dim isPrintling As Boolean = False
+                Dim isPrinting As Boolean = False
                 If mSectionSetView.SelectedSection.SectionConfiguration.Fields.TryGet(RegFormPropList, mField) Then
                     Dim propertyListCell As PropertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
                     For Each propertyInstance As PropertyInstance In propertyListCell.PropertyInstances
                         If propertyInstance.Name = BatchNumberPropertyCaption Then
                             If Len(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value)) > 0 Then
                                 e.MenuContainer.Add("Print Barcode", True, False, "print_barcode")
-                                isPrintling = True
+                                isPrinting = True
                             End If
                         End If
                     Next
                 End If
-                If Not isPrintling Then
+                If Not isPrinting Then
                     e.MenuContainer.Add("Print Barcode", False, False, "print_barcode")
                 End If
             End If
@@ -1475,12 +1475,12 @@ Public Class ENSubmitFT
     Public Function DoCommand(ByVal verbNode As System.Xml.XmlElement, ByVal resultDoc As System.Xml.XmlDocument) As System.Xml.XmlElement Implements LanveTec.ENFramework.Server.IENCommandHandler.DoCommand
 
         Dim statusNode As System.Xml.XmlElement = resultDoc.CreateElement("STATUS")
-        Dim adapt8 As New COWSWebServiceMethodsSoapPort
+        Dim soapPort As New COWSWebServiceMethodsSoapPort
 
-        Dim prompt1 As String
-        Dim prompt6 As String
+        Dim soapResponse As String
+        Dim postData As String
         Dim result As String
-        Dim regelec1 As String = String.Empty
+        Dim scheme As String = String.Empty
         Dim regmethod As String
         Dim y As Integer
         Dim commandTag As String = String.Empty
@@ -1488,7 +1488,7 @@ Public Class ENSubmitFT
         Dim password As String = String.Empty
         Dim struc As String = String.Empty
         Dim regfields As String = String.Empty
-        Dim websevradd As String = String.Empty
+        Dim webServiceAddress As String = String.Empty
         Dim reghost As String = String.Empty
         Dim substance_name As String = String.Empty
         Dim ACX_ID As String = String.Empty
@@ -1529,9 +1529,9 @@ Public Class ENSubmitFT
                                 ElseIf node.ChildNodes.Item(y).Name = "fields" Then
                                     regfields = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
                                 ElseIf node.ChildNodes.Item(y).Name = "wsdl" Then
-                                    websevradd = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
-                                    Dim uri As New Uri(websevradd)
-                                    regelec1 = uri.Scheme
+                                    webServiceAddress = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
+                                    Dim uri As New Uri(webServiceAddress)
+                                    scheme = uri.Scheme
                                 ElseIf node.ChildNodes.Item(y).Name = "hostname" Then
                                     reghost = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
                                 End If
@@ -1557,9 +1557,9 @@ Public Class ENSubmitFT
                                 ElseIf node.ChildNodes.Item(y).Name = "fields" Then
                                     regfields = IIf(node.ChildNodes.Item(y).ChildNodes.Count > 0, node.ChildNodes.Item(y).ChildNodes.Item(0).Value, "")
                                 ElseIf node.ChildNodes.Item(y).Name = "wsdl" Then
-                                    websevradd = IIf(node.ChildNodes.Item(y).ChildNodes.Count > 0, node.ChildNodes.Item(y).ChildNodes.Item(0).Value, "")
-                                    Dim uri As New Uri(websevradd)
-                                    regelec1 = uri.Scheme
+                                    webServiceAddress = IIf(node.ChildNodes.Item(y).ChildNodes.Count > 0, node.ChildNodes.Item(y).ChildNodes.Item(0).Value, "")
+                                    Dim uri As New Uri(webServiceAddress)
+                                    scheme = uri.Scheme
                                 ElseIf node.ChildNodes.Item(y).Name = "hostname" Then
                                     reghost = IIf(node.ChildNodes.Item(y).ChildNodes.Count > 0, node.ChildNodes.Item(y).ChildNodes.Item(0).Value, "")
                                 End If
@@ -1591,9 +1591,9 @@ Public Class ENSubmitFT
                                 ElseIf node.ChildNodes.Item(y).Name = "fields" Then
                                     regfields = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
                                 ElseIf node.ChildNodes.Item(y).Name = "wsdl" Then
-                                    websevradd = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
-                                    Dim uri As New Uri(websevradd)
-                                    regelec1 = uri.Scheme
+                                    webServiceAddress = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
+                                    Dim uri As New Uri(webServiceAddress)
+                                    scheme = uri.Scheme
                                 ElseIf node.ChildNodes.Item(y).Name = "hostname" Then
                                     reghost = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
                                 End If
@@ -1621,9 +1621,9 @@ Public Class ENSubmitFT
                                     regfields = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
                                     printedBarcode = regfields
                                 ElseIf node.ChildNodes.Item(y).Name = "wsdl" Then
-                                    websevradd = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
-                                    Dim uri As New Uri(websevradd)
-                                    regelec1 = uri.Scheme
+                                    webServiceAddress = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
+                                    Dim uri As New Uri(webServiceAddress)
+                                    scheme = uri.Scheme
                                 ElseIf node.ChildNodes.Item(y).Name = "hostname" Then
                                     reghost = node.ChildNodes.Item(y).ChildNodes.Item(0).Value
                                 End If
@@ -1689,16 +1689,16 @@ Public Class ENSubmitFT
                     "&return_location=&no_gui=true&action="
                 End If
 
-                prompt6 = Theform
+                postData = Theform
                 result = IIf(sessionTag = "", "", "ticket=" & sessionTag & "&") & "CSUserName=" & username & "&CSUserID=" & password
 
-                prompt6 = result & "&" & prompt6
+                postData = result & "&" & postData
 
-                prompt6 = prompt6 & "&confirmcompoundselection=1"
+                postData = postData & "&confirmcompoundselection=1"
 
                 Me.Connection.WriteLogStream("Calling POST CreateSubstance3.asp; HostName: " & reghost & " Fields: " & Theform)
 
-                result = PostUtils.CShttpRequest2("POST", reghost, "/ChemInv/GUI/CreateSubstance3.asp?", "INVRegFT", prompt6, regelec1)
+                result = PostUtils.CShttpRequest2("POST", reghost, "/ChemInv/GUI/CreateSubstance3.asp?", "INVRegFT", postData, scheme)
 
                 Me.Connection.WriteLogStream("Return from POST CreateSubstance3.asp; " & result)
 
@@ -1711,28 +1711,28 @@ Public Class ENSubmitFT
                     regfields = regfields & "&&INV_CONTAINERS.COMPOUND_ID=" & compound_id
 
                     'Compound Successfully Registered, Now Create Container
-                    adapt8.Url = websevradd
+                    soapPort.Url = webServiceAddress
 
                     regfields = regfields & "&&inv_containers.IsFullLocation=true"
                     regfields = regfields & "&&IsAmpersandEscaped=true"
 
                     If sessionTag <> "" Then
                         Me.Connection.WriteLogStream("Calling SoapClient.CreateContainerSSO; Fields: " & regfields & " StructData: " & struc)
-                        prompt1 = adapt8.CreateContainerSSO(sessionTag, regfields, struc)
+                        soapResponse = soapPort.CreateContainerSSO(sessionTag, regfields, struc)
 
                     Else
                         Me.Connection.WriteLogStream("Calling SoapClient.CreateContainer; Username: " & username & " Fields: " & regfields & " StructData: " & struc)
-                        prompt1 = adapt8.CreateContainer(username, password, regfields, struc)
+                        soapResponse = soapPort.CreateContainer(username, password, regfields, struc)
 
                     End If
-                    Me.Connection.WriteLogStream("Return From SoapClient: " & prompt1.Trim)
+                    Me.Connection.WriteLogStream("Return From SoapClient: " & soapResponse.Trim)
                     If Not String.IsNullOrEmpty(compound_id) Then statusNode.SetAttribute("CompoundID", compound_id)
-                    statusNode.InnerText = prompt1.Trim
+                    statusNode.InnerText = soapResponse.Trim
 
                 Else
                     If UBound(search_ID) > 2 Then
 
-                        statusNode.InnerText = prompt6
+                        statusNode.InnerText = postData
                     Else
                         statusNode.InnerText = result
                     End If
@@ -1740,60 +1740,60 @@ Public Class ENSubmitFT
 
             ElseIf commandTag = "CreateContainer" Then
 
-                adapt8.Url = websevradd
-                prompt1 = adapt8.EchoString("ttt")
+                soapPort.Url = webServiceAddress
+                soapResponse = soapPort.EchoString("ttt")
 
                 regfields = regfields & "&&inv_containers.IsFullLocation=true"
                 regfields = regfields & "&&IsAmpersandEscaped=true"
                 If sessionTag <> "" Then
                     Me.Connection.WriteLogStream("Calling SoapClient.CreateContainerSSO; Fields: " & regfields)
-                    prompt1 = adapt8.CreateContainerSSO(sessionTag, regfields, struc)
+                    soapResponse = soapPort.CreateContainerSSO(sessionTag, regfields, struc)
                 Else
                     Me.Connection.WriteLogStream("Calling SoapClient.CreateContainer; Username: " & username & " Fields: " & regfields)
-                    prompt1 = adapt8.CreateContainer(username, password, regfields, struc)
+                    soapResponse = soapPort.CreateContainer(username, password, regfields, struc)
                 End If
-                Me.Connection.WriteLogStream("Return From SoapClient: " & prompt1)
-                statusNode.InnerText = prompt1
+                Me.Connection.WriteLogStream("Return From SoapClient: " & soapResponse)
+                statusNode.InnerText = soapResponse
             ElseIf commandTag = "GetContainerID" Then
-                adapt8.Url = websevradd
+                soapPort.Url = webServiceAddress
                 Me.Connection.WriteLogStream("Calling SoapClient.FetchContainerIDViaBarcode; Barcode: " & printedBarcode & " Fields: " & regfields)
 
                 If sessionTag <> "" Then
                     Me.Connection.WriteLogStream("Calling SoapClient.FetchContainerIDViaBarcodeSSO; Barcode: " & printedBarcode)
-                    prompt1 = adapt8.FetchContainerIDViaBarcodeSSO(printedBarcode, sessionTag)
+                    soapResponse = soapPort.FetchContainerIDViaBarcodeSSO(printedBarcode, sessionTag)
 
                 Else
                     Me.Connection.WriteLogStream("Calling SoapClient.FetchContainerIDViaBarcode; Barcode: " & printedBarcode & " Fields: " & regfields)
-                    prompt1 = adapt8.FetchContainerIDViaBarcode(printedBarcode, UCase(username), UCase(password))
+                    soapResponse = soapPort.FetchContainerIDViaBarcode(printedBarcode, UCase(username), UCase(password))
                 End If
-                Me.Connection.WriteLogStream("Return From SoapClient: " & prompt1)
-                statusNode.InnerText = prompt1
+                Me.Connection.WriteLogStream("Return From SoapClient: " & soapResponse)
+                statusNode.InnerText = soapResponse
             ElseIf commandTag = "UpdateContainer" Then
 
-                adapt8.Url = websevradd
+                soapPort.Url = webServiceAddress
                 Me.Connection.WriteLogStream("Going to Update container")
-                prompt1 = adapt8.EchoString("ttt")
+                soapResponse = soapPort.EchoString("ttt")
 
                 regfields = regfields & "&&inv_containers.IsFullLocation=true"
                 regfields = regfields & "&&IsAmpersandEscaped=true"
 
                 If sessionTag <> "" Then
                     Me.Connection.WriteLogStream("Calling SoapClient.UpdateContainerSSO; Fields: " & regfields)
-                    prompt1 = adapt8.UpdateContainerSSO(sessionTag, regfields)
+                    soapResponse = soapPort.UpdateContainerSSO(sessionTag, regfields)
                 Else
                     Me.Connection.WriteLogStream("Calling SoapClient.UpdateContainer; Username: " & username & " Fields: " & regfields)
-                    prompt1 = adapt8.UpdateContainer(UCase(username), UCase(password), regfields)
+                    soapResponse = soapPort.UpdateContainer(UCase(username), UCase(password), regfields)
                 End If
-                Me.Connection.WriteLogStream("Return From SoapClient: " & prompt1)
-                statusNode.InnerText = prompt1
+                Me.Connection.WriteLogStream("Return From SoapClient: " & soapResponse)
+                statusNode.InnerText = soapResponse
 
             End If
 
             Me.Connection.WriteLogStream("==>> ENINVRegistration.ENSubmitFT:  Function DoCommand Exiting Normal.")
             Return statusNode
-        Catch reglocfunc As Exception
+        Catch ex As Exception
             Me.Connection.WriteLogStream("==>> ENINVRegistration.ENSubmitFT:  Function DoCommand Exiting Error.")
-            Throw reglocfunc
+            Throw ex
         End Try
 
     End Function
