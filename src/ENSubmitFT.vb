@@ -151,13 +151,13 @@ Public Class ENSubmitFT
                 tableCell.TableProperties.TryGet(fieldName, tableProperty)
 
                 Dim tableRow As TableRow = tableCell.TableRows(0)
-                Dim tableCel As TableCell = CType(tableRow.TableCells(tableProperty), TableCell)
+                Dim tableCel As TableCell = tableRow.TableCells(tableProperty)
                 tableCel.SetCellValue(fieldValue)
 
                 If errorField <> "" Then
                     tableCell.TableProperties.TryGet(errorField, tableProperty)
                     tableRow = tableCell.TableRows(0)
-                    tableCel = CType(tableRow.TableCells(tableProperty), TableCell)
+                    tableCel = tableRow.TableCells(tableProperty)
                     tableCel.SetCellValue(errorStr)
                 End If
 
@@ -352,9 +352,9 @@ Public Class ENSubmitFT
             End If
         End With
     End Sub
-    Dim mCmpdCols(65, 1, 1) As String
-    Dim mRegMappings(65, 1, 1) As String
-    Dim mBatchMappings(65, 1, 1) As String
+    Dim mCmpdCols(kMaxFormProperties, 1, 1) As String
+    Dim mRegMappings(kMaxFormProperties, 1, 1) As String
+    Dim mBatchMappings(kMaxFormProperties, 1, 1) As String
     Public Const kMaxFormProperties As Long = 65
     Private Sub GetRegMappingConfigProperties()
         Dim attributeCount As Integer
@@ -435,8 +435,8 @@ Public Class ENSubmitFT
                                 If tableCell.Rows.Count = 1 Then
 
                                     tableRow = tableCell.TableRows(0)
-                                    tableCel = CType(tableRow.TableCells(tableProperty), TableCell)
-                                    mRegMappings(x, 1, 0) = CType(tableCel, LanveTec.ENStandard.Grid.GridValue).Value
+                                    tableCel = tableRow.TableCells(tableProperty)
+                                    mRegMappings(x, 1, 0) = tableCel.Value
                                 End If
                             End If
 
@@ -480,8 +480,8 @@ Public Class ENSubmitFT
                         If Not tableProperty Is Nothing Then
                             If tableCell.Rows.Count = 1 Then
                                 tableRow = tableCell.TableRows(0)
-                                tableCel = CType(tableRow.TableCells(tableProperty), TableCell)
-                                mBatchMappings(x, 1, 0) = CType(tableCel, LanveTec.ENStandard.Grid.GridValue).Value
+                                tableCel = tableRow.TableCells(tableProperty)
+                                mBatchMappings(x, 1, 0) = tableCel.Value
                             End If
                         End If
 
@@ -523,9 +523,9 @@ Public Class ENSubmitFT
             End If
 
             If Len(mRegNumber) > 0 And Len(mBatchNumber) > 0 Then mOn = True
-            Return CType(mOn, Boolean)
+            Return mOn
         Else
-            Return CType(False, Boolean)
+            Return False
         End If
     End Function
     '==========================================================================
@@ -547,7 +547,7 @@ Public Class ENSubmitFT
                 ElseIf TypeOf mfield.Tag Is PropertyListField Then
                     For Each userProp As PropertyInstance In CType(mSection.SectionCells(mfield), PropertyInstances)
                         If userProp.Name <> TempidPropName And userProp.Name <> RegNumberPropName And userProp.Name <> BatchNumberPropName Then
-                            msDBFieldStr = msDBFieldStr & userProp.Name & "=" & CType(userProp, LanveTec.ENStandard.Grid.GridValue).Value & "&&"
+                            msDBFieldStr = msDBFieldStr & userProp.Name & "=" & userProp.Value & "&&"
                         End If
                     Next
                 ElseIf TypeOf mfield.Tag Is TableField Then
@@ -721,15 +721,15 @@ Public Class ENSubmitFT
                 For Each propertyInstance In propertyListCell.PropertyInstances
 
                     If Not propertyInstance Is Nothing Then
-                        If Len(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value) > 0 Then
+                        If Len(propertyInstance.Value) > 0 Then
                             If propertyInstance.Name = RegNumberPropName Or propertyInstance.Name = BatchNumberPropName Or propertyInstance.Name = TempidPropName Then
 
                                 If propertyInstance.Name = RegNumberPropName Then
-                                    msDBFieldStr = msDBFieldStr & "inv_containers.compound_id_fk" & "=" & CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value & "&&"
+                                    msDBFieldStr = msDBFieldStr & "inv_containers.compound_id_fk" & "=" & propertyInstance.Value & "&&"
                                 End If
 
                                 If propertyInstance.Name = BatchNumberPropName Then
-                                    msDBFieldStr = msDBFieldStr & "inv_containers.barcode" & "=" & CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value.ToString.Trim & "&&"
+                                    msDBFieldStr = msDBFieldStr & "inv_containers.barcode" & "=" & propertyInstance.Value.ToString.Trim & "&&"
                                 End If
                             End If
                         End If
@@ -743,9 +743,9 @@ Public Class ENSubmitFT
                             If tableSectionCell.Rows.Count = 1 Then
                                 tableSectionCellRow = tableSectionCell.TableRows(0)
                                 tableCell = tableSectionCellRow.TableCells(tableProperty)
-                                If Len(CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value) > 0 Then
+                                If Len(tableCell.Value) > 0 Then
                                     If tableProperty.Name = "Salt_ID" Or tableProperty.Name = "Salt_Name" Or tableProperty.Name = "Salt_MW" Or tableProperty.Name = "Salt_Equivalents" Then
-                                        msDBFieldStr = msDBFieldStr & tableProperty.Name & "=" & CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value & "&&"
+                                        msDBFieldStr = msDBFieldStr & tableProperty.Name & "=" & tableCell.Value & "&&"
                                     End If
                                 End If
                             End If
@@ -758,9 +758,9 @@ Public Class ENSubmitFT
                             If tableSectionCell1.Rows.Count = 1 Then
                                 tableSectionCellRow1 = tableSectionCell1.TableRows(0)
                                 tableCell = tableSectionCellRow1.TableCells(tableProperty)
-                                If Len(CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value) > 0 Then
+                                If Len(tableCell.Value) > 0 Then
                                     If tableProperty.Name = "solvate_ID" Or tableProperty.Name = "solvate_NAME" Or tableProperty.Name = "solvate_MW" Or tableProperty.Name = "solvate_EQUIVALENTS" Then
-                                        msDBFieldStr = msDBFieldStr & tableProperty.Name & "=" & CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value & "&&"
+                                        msDBFieldStr = msDBFieldStr & tableProperty.Name & "=" & tableCell.Value & "&&"
                                     End If
                                 End If
                             End If
@@ -807,7 +807,7 @@ Public Class ENSubmitFT
 
                 propertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
                 For Each propertyInstance In propertyListCell.PropertyInstances
-                    If Not CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value Is Nothing And Not String.IsNullOrEmpty(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value) Then
+                    If Not propertyInstance.Value Is Nothing And Not String.IsNullOrEmpty(propertyInstance.Value) Then
                         If Not propertyInstance.Name = RegNumberPropName And Not propertyInstance.Name = TempidPropName Then
                             For x = 0 To UBound(mRegMappings)
                                 If Len(mRegMappings(x, 0, 0)) > 0 Then
@@ -816,22 +816,22 @@ Public Class ENSubmitFT
                                         If strary(0) = mField.Name Then
                                             If strary(1) = propertyInstance.Name Then
                                                 value = String.Empty
-                                                If TypeOf CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).PropertyType Is DateTimePropertyType Then
-                                                    dtvalue = CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).DateValue
+                                                If TypeOf propertyInstance.PropertyType Is DateTimePropertyType Then
+                                                    dtvalue = propertyInstance.DateValue
                                                     dtvalue1 = dtvalue.LocalDate.AddMinutes(dtvalue.Bias)
                                                     value = String.Format("{0:u}", dtvalue1)
-                                                ElseIf TypeOf CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).PropertyType Is NumericPropertyType Then
-                                                    Dim number As String = CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value.ToString()
-                                                    Double.TryParse(number.Trim((CType(propertyInstance, DataGridCell).PropertyUnits & "").ToCharArray()), numericValue)
+                                                ElseIf TypeOf propertyInstance.PropertyType Is NumericPropertyType Then
+                                                    Dim number As String = propertyInstance.Value.ToString()
+                                                    Double.TryParse(number.Trim((propertyInstance.PropertyUnits & "").ToCharArray()), numericValue)
                                                     numfmt = New CultureInfo("en-US", False).NumberFormat
                                                     numfmt.NumberGroupSizes = New Integer(0) {0}
                                                     If numericValue = CType(numericValue, Int32) Then
                                                         numfmt.NumberDecimalDigits = 0
                                                     End If
                                                     value = numericValue.ToString("n", numfmt)
-                                                    If Not String.IsNullOrEmpty(CType(propertyInstance, DataGridCell).PropertyUnits) Then value &= " " & CType(propertyInstance, DataGridCell).PropertyUnits
+                                                    If Not String.IsNullOrEmpty(propertyInstance.PropertyUnits) Then value &= " " & propertyInstance.PropertyUnits
                                                 Else
-                                                    value = CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value
+                                                    value = propertyInstance.Value
                                                     If Not (mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.SUBSTANCE_NAME") Or mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.CAS") Or mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.ACX_ID")) Then
                                                         value = value.Replace("&", "\&")
                                                     End If
@@ -855,9 +855,9 @@ Public Class ENSubmitFT
                             If tableSectionCell.Rows.Count = 1 Then
                                 tableSectionCellRow = tableSectionCell.TableRows(0)
                                 tableCell = tableSectionCellRow.TableCells(tableProperty)
-                                If Len(CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value) > 0 Then
+                                If Len(tableCell.Value) > 0 Then
                                     If tableProperty.Name = "Salt_ID" Or tableProperty.Name = "Salt_Name" Or tableProperty.Name = "Salt_MW" Or tableProperty.Name = "Salt_Equivalents" Then
-                                        mRegFieldValues = mRegFieldValues & tableProperty.Name & "=" & CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value & "&&"
+                                        mRegFieldValues = mRegFieldValues & tableProperty.Name & "=" & tableCell.Value & "&&"
                                     End If
                                 End If
                             End If
@@ -870,9 +870,9 @@ Public Class ENSubmitFT
                             If tableSectionCell1.Rows.Count = 1 Then
                                 tableSectionCellRow1 = tableSectionCell1.TableRows(0)
                                 tableCell = tableSectionCellRow1.TableCells(tableProperty1)
-                                If Len(CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value) > 0 Then
+                                If Len(tableCell.Value) > 0 Then
                                     If tableProperty1.Name = "solvate_ID" Or tableProperty1.Name = "solvate_NAME" Or tableProperty1.Name = "solvate_MW" Or tableProperty1.Name = "solvate_EQUIVALENTS" Then
-                                        mRegFieldValues = mRegFieldValues & tableProperty1.Name & "=" & CType(tableCell, LanveTec.ENStandard.Grid.GridValue).Value & "&&"
+                                        mRegFieldValues = mRegFieldValues & tableProperty1.Name & "=" & tableCell.Value & "&&"
                                     End If
                                 End If
                             End If
@@ -945,7 +945,7 @@ Public Class ENSubmitFT
                 Dim propertyInstance As PropertyInstance
 
                 For Each propertyInstance In propertyListCell.PropertyInstances
-                    If Not CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value Is Nothing And Not String.IsNullOrEmpty(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value) Then
+                    If Not propertyInstance.Value Is Nothing And Not String.IsNullOrEmpty(propertyInstance.Value) Then
                         For x = 0 To UBound(mRegMappings)
                             If Len(mRegMappings(x, 0, 0)) > 0 Then
                                 Dim strary() As String = Split(mRegMappings(x, 0, 0), ".")
@@ -956,12 +956,12 @@ Public Class ENSubmitFT
 
                                             If mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.QTY_INITIAL") Then
                                                 Dim value As Double
-                                                If Double.TryParse(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value).Trim((CType(propertyInstance, DataGridCell).PropertyUnits & "").ToCharArray()), value) Then quantityRequired = value
+                                                If Double.TryParse(Trim(propertyInstance.Value).Trim((propertyInstance.PropertyUnits & "").ToCharArray()), value) Then quantityRequired = value
                                             End If
 
                                             If mRegMappings(x, 1, 1).ToUpper.Equals("INV_CONTAINERS.QTY_MAX") Then
                                                 Dim value As Double
-                                                If Double.TryParse(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value).Trim((CType(propertyInstance, DataGridCell).PropertyUnits & "").ToCharArray()), value) Then quantityAvailable = value
+                                                If Double.TryParse(Trim(propertyInstance.Value).Trim((propertyInstance.PropertyUnits & "").ToCharArray()), value) Then quantityAvailable = value
                                             End If
 
                                             Exit For
@@ -1194,8 +1194,7 @@ Public Class ENSubmitFT
         Dim CreateContainer As String = ""
         Dim UpdateBatch As String = ""
         Dim registerStructure As String = ""
-        Dim tmp As Object = GetFunctionality(UpdateBatch, registerStructure, CreateContainer)
-        If CBool(tmp) Then
+        If CBool(GetFunctionality(UpdateBatch, registerStructure, CreateContainer)) Then
 
             If registerStructure = "True" Then
                 e.MenuContainer.Add("Create Container", True, False, "register_structure")
@@ -1215,7 +1214,7 @@ Public Class ENSubmitFT
                     Dim propertyListCell As PropertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
                     For Each propertyInstance As PropertyInstance In propertyListCell.PropertyInstances
                         If propertyInstance.Name = BatchNumberPropertyCaption Then
-                            If Len(Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value)) > 0 Then
+                            If Len(Trim(propertyInstance.Value)) > 0 Then
                                 e.MenuContainer.Add("Print Barcode", True, False, "print_barcode")
                                 isPrinting = True
                             End If
@@ -1266,7 +1265,7 @@ Public Class ENSubmitFT
                             Dim propertyInstance As PropertyInstance
                             For Each propertyInstance In propertyListCell.PropertyInstances
                                 If propertyInstance.Name = BatchNumberPropName Then
-                                    barcode = Trim(CType(propertyInstance, LanveTec.ENStandard.Grid.GridValue).Value)
+                                    barcode = Trim(propertyInstance.Value)
                                     Exit For
                                 End If
                             Next
