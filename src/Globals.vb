@@ -18,8 +18,7 @@ Friend Module Globals
     Public Function ReverseString(ByVal s As String) As String
         Dim charArray() As Char = s.ToCharArray()
         Array.Reverse(charArray)
-        Dim newS As New [String](charArray)
-        Return newS
+        Return New String(charArray)
     End Function
 
 End Module

@@ -22,7 +22,7 @@ Module PostUtils
         Dim enc As System.Text.ASCIIEncoding
         Dim myHttpWebRequest As HttpWebRequest
         Dim myWebResponse As WebResponse
-        Dim byte1 As Byte()
+        Dim postBytes As Byte()
         Dim postStream As Stream
         Dim myStreamReader As StreamReader
 
@@ -36,13 +36,13 @@ Module PostUtils
         myHttpWebRequest.ContentType = "application/x-www-form-urlencoded"
         ' ASCII encoding turns any non-ASCII character into "?". Encode pData first, for example
         ' with URLEncode, whose output is pure ASCII.
-        byte1 = enc.GetBytes(pData)
+        postBytes = enc.GetBytes(pData)
         ' ContentLength must be set before GetRequestStream and must equal the bytes written, or
         ' the request fails.
-        myHttpWebRequest.ContentLength = byte1.Length
+        myHttpWebRequest.ContentLength = postBytes.Length
         'Create stream and write the data into it
         postStream = myHttpWebRequest.GetRequestStream
-        postStream.Write(byte1, 0, byte1.Length)
+        postStream.Write(postBytes, 0, postBytes.Length)
         ' Closing the stream ends the body. GetResponse then waits for the reply and throws
         ' WebException for error statuses.
         postStream.Close()
@@ -67,12 +67,9 @@ Module PostUtils
     '               URL value.
     '--------------------------------------------------------------------------------'
     Public Function URLEncode(ByVal inputStr As String) As String
-        Dim Str As String
-
         ' UrlEncode uses UTF-8, turns spaces into "+" and other reserved characters into %XX, so
         ' "a b&c" becomes "a+b%26c".
-        Str = HttpUtility.UrlEncode(inputStr)
-        URLEncode = Str
+        URLEncode = HttpUtility.UrlEncode(inputStr)
 
     End Function
 
