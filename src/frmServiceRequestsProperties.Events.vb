@@ -347,39 +347,38 @@ PROC_EXIT:
 	''' </summary>
 	Private Sub ConstructConfigXmlString()
 		Dim xdoc As Xml.XmlDocument = New Xml.XmlDocument()
-		Dim X As XmlElement
-        X = xdoc.CreateElement("configuration")
+		Dim element As XmlElement
+        element = xdoc.CreateElement("configuration")
 		With Me
-			Dim element As Xml.XmlElement = X
 			Dim idx As Integer
 			Dim numfields As Integer
 			
 			'Get credentials
 			
-			X.SetAttribute("UpdateBatch", .ChkUpdateBatch.Checked)
+			element.SetAttribute("UpdateBatch", .ChkUpdateBatch.Checked)
 			' The Boolean check states are stored as the strings "True" or "False".
-			X.SetAttribute("RegisterStructure", .ChkRegisterStructure.Checked)
-			X.SetAttribute("PrintBarcode", .ChkCreateCompound.Checked)
+			element.SetAttribute("RegisterStructure", .ChkRegisterStructure.Checked)
+			element.SetAttribute("PrintBarcode", .ChkCreateCompound.Checked)
 			
 			' If neither option is checked, reg_type is not written at all.
 			If .OptRegType.Item(0).Checked = True Then ' Permanent
-				X.SetAttribute("reg_type", "RegPerm")
+				element.SetAttribute("reg_type", "RegPerm")
 			ElseIf .OptRegType.Item(1).Checked = True Then ' Temp 
-				X.SetAttribute("reg_type", "RegTemp")
+				element.SetAttribute("reg_type", "RegTemp")
 			End If
 			
 			' Only these five indexes are mapped. If none of them is checked, reg_method is left
 			' off.
 			If .OptRegMethod.Item(0).Checked = True Then ' UniqueDeleteTemp 
-				X.SetAttribute("reg_method", "UniqueDeleteTemp")
+				element.SetAttribute("reg_method", "UniqueDeleteTemp")
 			ElseIf .OptRegMethod.Item(1).Checked = True Then ' Unique
-				X.SetAttribute("reg_method", "Unique")
+				element.SetAttribute("reg_method", "Unique")
 			ElseIf .OptRegMethod.Item(2).Checked = True Then ' Override 
-				X.SetAttribute("reg_method", "Override")
+				element.SetAttribute("reg_method", "Override")
 			ElseIf .OptRegMethod.Item(3).Checked = True Then ' NewBatch 
-				X.SetAttribute("reg_method", "NewBatch")
+				element.SetAttribute("reg_method", "NewBatch")
 			ElseIf .OptRegMethod.Item(6).Checked = True Then ' Prompt
-				X.SetAttribute("reg_method", "Prompt")
+				element.SetAttribute("reg_method", "Prompt")
 			End If
 			
 			'Get Field to Link Request on - Fields listed on Subsection of "Request Reg Form" section 
@@ -394,28 +393,28 @@ PROC_EXIT:
 			' The username and password are written only for the SetInConfig option. The other
 			' options store just the mode.
 			If .OptCredentials.Item(0).Checked = True Then
-				X.SetAttribute("credentials_opt", "SetInConfig")
-				X.SetAttribute("password", .txtPassword.Text)
-				X.SetAttribute("username", .TxtUsername.Text)
+				element.SetAttribute("credentials_opt", "SetInConfig")
+				element.SetAttribute("password", .txtPassword.Text)
+				element.SetAttribute("username", .TxtUsername.Text)
 			ElseIf .OptCredentials.Item(1).Checked = True Then ' ELNCredentials
-				X.SetAttribute("credentials_opt", "ELNCredentials")
+				element.SetAttribute("credentials_opt", "ELNCredentials")
 			ElseIf .OptCredentials.Item(2).Checked = True Then ' Prompt
-				X.SetAttribute("credentials_opt", "Prompt")
+				element.SetAttribute("credentials_opt", "Prompt")
 			End If
 			
 			'get WSDL path
 			
-			X.SetAttribute("wsdl_path", .txtWSDL.Text)
+			element.SetAttribute("wsdl_path", .txtWSDL.Text)
 			
 			'get COWS application server
-			X.SetAttribute("cows_app_server_name", .txtCOWSAppServerName.Text)
+			element.SetAttribute("cows_app_server_name", .txtCOWSAppServerName.Text)
 			
 			'get Message
 			
-			X.SetAttribute("UpdateBatchMessage", .txtMessage.Text)
-			X.SetAttribute("UpdateBatchPrompt", CInt(.ChkPromptForMessage.CheckState))
-			X.SetAttribute("ChangeStateName", .txtStateName.Text)
-			X.SetAttribute("UserGroup", .txtGroupName.Text)
+			element.SetAttribute("UpdateBatchMessage", .txtMessage.Text)
+			element.SetAttribute("UpdateBatchPrompt", CInt(.ChkPromptForMessage.CheckState))
+			element.SetAttribute("ChangeStateName", .txtStateName.Text)
+			element.SetAttribute("UserGroup", .txtGroupName.Text)
 			
             'Get Validations
 			
@@ -426,10 +425,10 @@ PROC_EXIT:
                     ' Nothing cells have length 0 and write nothing. Rows with the same suffix
                     ' overwrite each other, so the last row wins.
                     If Len(.Rows(idx).Cells(3).Value) > 0 Then
-                        X.SetAttribute("regexpr_" & .Rows(idx).Cells(4).Value, .Rows(idx).Cells(3).Value)
+                        element.SetAttribute("regexpr_" & .Rows(idx).Cells(4).Value, .Rows(idx).Cells(3).Value)
                     End If
                     If Len(.Rows(idx).Cells(2).Value) > 0 Then
-                        X.SetAttribute("message_" & .Rows(idx).Cells(4).Value, .Rows(idx).Cells(2).Value)
+                        element.SetAttribute("message_" & .Rows(idx).Cells(4).Value, .Rows(idx).Cells(2).Value)
                     End If
                 End With
 			Next idx
@@ -445,11 +444,10 @@ PROC_EXIT:
                 ' Form_Property1 and Form_Property2 are written with Max_Form_Properties = 2. A
                 ' reader should loop from 1 to that maximum.
                 Dim rowCount As Integer = .Rows.Count
-                Dim total As Integer = rowCount
 
-                If total > 0 Then
+                If rowCount > 0 Then
 
-                    For idx = 0 To total - 1
+                    For idx = 0 To rowCount - 1
                         If (.Rows(idx).Cells(0).FormattedValue And .Rows(idx).Cells(2).Value <> "") Then
                             numfields = numfields + 1
                             element.SetAttribute("Form_Property" & numfields, .Rows(idx).Cells(1).Value)
@@ -471,12 +469,10 @@ PROC_EXIT:
 			With DataGridView3
 
                 Dim rowCount As Integer
-                Dim total As Integer
                 rowCount = .Rows.Count
-                total = rowCount
 
-                If total > 0 Then
-                    For idx = 0 To total - 1
+                If rowCount > 0 Then
+                    For idx = 0 To rowCount - 1
                         If (.Rows(idx).Cells(0).FormattedValue And .Rows(idx).Cells(2).Value <> "") Then
                             numfields = numfields + 1
                             element.SetAttribute("BatchUpdate_Form_Property" & numfields, .Rows(idx).Cells(1).Value)
@@ -490,7 +486,7 @@ PROC_EXIT:
 			
 			element.SetAttribute("Max_BatchUpdate", numfields)
 
-			Me.mConfigXml = X
+			Me.mConfigXml = element
 			
 		End With
 		

@@ -10,8 +10,7 @@ Partial Friend Class frmServiceRequestsProperties
 
         Dim i, j, lc, lp As Integer
         Dim prop, value, regtype, regmethod, credopt As String
-        Dim XmlAttrib1 As XmlAttribute
-        Dim attribnumber As Integer
+        Dim attribute As XmlAttribute
         With mConfigXml
 
 
@@ -157,16 +156,16 @@ Partial Friend Class frmServiceRequestsProperties
 
             lp = DataGridView2.Rows.Count
             If lp > 0 Then
-                For Each XmlAttrib1 In .Attributes
+                For Each attribute In .Attributes
 
                     ' Only names starting with "Form_Property" match here.
                     ' "BatchUpdate_Form_Property..." does not start with that text, so it is
                     ' handled only by the batch loop below.
-                    If (Microsoft.VisualBasic.Left(XmlAttrib1.Name, 13) = "Form_Property") Then
+                    If (Microsoft.VisualBasic.Left(attribute.Name, 13) = "Form_Property") Then
                         For j = 0 To lp - 1
                             ' The attribute value is compared with the shown name in column 1.
                             ' Only the first matching row is ticked.
-                            If DataGridView2.Rows(j).Cells(1).Value = XmlAttrib1.Value Then
+                            If DataGridView2.Rows(j).Cells(1).Value = attribute.Value Then
                                 DataGridView2.Rows(j).Cells(0).Value = True
                                 Exit For
                             End If
@@ -179,10 +178,10 @@ Partial Friend Class frmServiceRequestsProperties
 
             lp = DataGridView3.Rows.Count
             If lp > 0 Then
-                For Each XmlAttrib1 In .Attributes
-                    If (Microsoft.VisualBasic.Left(XmlAttrib1.Name, 25) = "BatchUpdate_Form_Property") Then
+                For Each attribute In .Attributes
+                    If (Microsoft.VisualBasic.Left(attribute.Name, 25) = "BatchUpdate_Form_Property") Then
                         For j = 0 To lp - 1
-                            If DataGridView3.Rows(j).Cells(1).Value = XmlAttrib1.Value Then
+                            If DataGridView3.Rows(j).Cells(1).Value = attribute.Value Then
                                 DataGridView3.Rows(j).Cells(0).Value = True
                                 Exit For
                             End If
@@ -269,8 +268,6 @@ Partial Friend Class frmServiceRequestsProperties
 
     Private Sub OptCredentials_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptCredentials.CheckedChanged
         If eventSender.Checked Then
-
-            Dim Index As Short = OptCredentials.GetIndex(eventSender)
 
             ' The username and password boxes and their labels are enabled only while the first
             ' credentials option is checked.
@@ -412,26 +409,22 @@ Partial Friend Class frmServiceRequestsProperties
     ''' </summary>
     Private Sub FillMoreConfigurationProperties()
         Dim j, lp As Integer
-        Dim prop As String = ""
-        Dim XmlAttrib1 As XmlAttribute
-        Dim attribnumber As Integer
+        Dim attribute As XmlAttribute
 
         With mConfigXml
 
-            attribnumber = .Attributes.Count
-            If attribnumber > 0 Then
+            If .Attributes.Count > 0 Then
 
                 ' Rows are counted once before the loop. A grid with no rows makes every inner
                 ' loop empty.
                 lp = DataGridView2.Rows.Count
-                For Each XmlAttrib1 In .Attributes
-                    If (Microsoft.VisualBasic.Left(XmlAttrib1.Name, 13) = "Form_Property") Then
+                For Each attribute In .Attributes
+                    If (Microsoft.VisualBasic.Left(attribute.Name, 13) = "Form_Property") Then
                         For j = 0 To lp - 1
-                            If DataGridView2.Rows(j).Cells(1).Value = XmlAttrib1.Value Then
-                                prop = XmlAttrib1.Value
+                            If DataGridView2.Rows(j).Cells(1).Value = attribute.Value Then
                                 ' Substring(13) keeps whatever follows the 13-character
                                 ' "Form_Property" prefix.
-                                DataGridView2.Rows(j).Cells(2).Value = NonNullString(.GetAttribute("Temp_Strucs_Field" & XmlAttrib1.Name.Substring(13)))
+                                DataGridView2.Rows(j).Cells(2).Value = NonNullString(.GetAttribute("Temp_Strucs_Field" & attribute.Name.Substring(13)))
                                 Exit For
                             End If
 
@@ -450,23 +443,19 @@ Partial Friend Class frmServiceRequestsProperties
     ''' </summary>
     Private Sub FillMoreConfigurationPropertiesForBatch()
         Dim j, lp As Integer
-        Dim prop As String = ""
-        Dim XmlAttrib1 As XmlAttribute
-        Dim attribnumber As Integer
+        Dim attribute As XmlAttribute
 
         With ConfigXml
 
-            attribnumber = .Attributes.Count
-            If attribnumber > 0 Then
+            If .Attributes.Count > 0 Then
 
                 lp = DataGridView3.Rows.Count
-                For Each XmlAttrib1 In .Attributes
-                    If (Microsoft.VisualBasic.Left(XmlAttrib1.Name, 25) = "BatchUpdate_Form_Property") Then
+                For Each attribute In .Attributes
+                    If (Microsoft.VisualBasic.Left(attribute.Name, 25) = "BatchUpdate_Form_Property") Then
                         For j = 0 To lp - 1
-                            If DataGridView3.Rows(j).Cells(1).Value = XmlAttrib1.Value Then
-                                prop = XmlAttrib1.Value
+                            If DataGridView3.Rows(j).Cells(1).Value = attribute.Value Then
                                 ' Substring(25) keeps whatever follows the 25-character prefix.
-                                DataGridView3.Rows(j).Cells(2).Value = NonNullString(.GetAttribute("Batch_Field" & XmlAttrib1.Name.Substring(25)))
+                                DataGridView3.Rows(j).Cells(2).Value = NonNullString(.GetAttribute("Batch_Field" & attribute.Name.Substring(25)))
                                 Exit For
                             End If
 
