@@ -40,7 +40,6 @@ Friend Class frmBrowserContainer
             ' compound id 42" matches, and the id is "42".
             If Strings.Right(Strings.Left(WebBrowser1.Document.DomDocument.All.Item(i).Innertext, 40), 30) = "You have selected compound id " Then
                 sTempMsgArr = Split(WebBrowser1.Document.DomDocument.All.Item(i).Innertext, "You have selected compound id ")
-                sTempMsgArr = Split(WebBrowser1.Document.DomDocument.All.Item(i).Innertext, "You have selected compound id ")
                 ' Index 1 holds everything after the first occurrence of the phrase. A later
                 ' matching element overwrites the id, so the last match wins. An empty id leaves
                 ' gCompoundID unchanged.
@@ -76,8 +75,6 @@ Friend Class frmBrowserContainer
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
-        Dim s As String
-        s = eventArgs.Url.ToString
         ' Submit is enabled only while the loaded URL contains "confirm", ignoring case. Each
         ' completed document re-checks this, so moving to another page disables it again.
         cmdClose.Enabled = eventArgs.Url.ToString.ToLower.Contains("confirm")
@@ -91,11 +88,6 @@ Friend Class frmBrowserContainer
     End Property
 
     Private Sub WebBrowser1_StatusTextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles WebBrowser1.StatusTextChanged
-        Dim objWebBrowser As System.Windows.Forms.WebBrowser
-
-        Dim sTemp As String
-        objWebBrowser = DirectCast(eventSender, System.Windows.Forms.WebBrowser)
-        sTemp = objWebBrowser.StatusText
         On Error Resume Next
         On Error GoTo 0
 
@@ -103,7 +95,6 @@ Friend Class frmBrowserContainer
 
     Private Sub frmBrowserContainer_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         'Cancel is not currently used
 
         eventArgs.Cancel = Cancel
@@ -137,7 +128,7 @@ ErrHandler:
     Private Sub BrowseTo(ByVal Direction As BrowseDirection, Optional ByVal strURL As String = "")
     End Sub
 
-    Private Sub Log(ByVal Place As String, Optional ByRef Name_Renamed As Object = vbNullString, Optional ByRef Value As Object = vbNullString, Optional ByRef Name1 As Object = vbNullString, Optional ByRef Value1 As Object = vbNullString)
+    Private Sub Log(ByVal Place As String, Optional ByRef Name As Object = vbNullString, Optional ByRef Value As Object = vbNullString, Optional ByRef Name1 As Object = vbNullString, Optional ByRef Value1 As Object = vbNullString)
     End Sub
 
     Private Sub WebBrowser1_WindowClosing(ByVal IsChildWindow As Boolean, ByRef Cancel As Boolean)
