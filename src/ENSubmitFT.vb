@@ -282,10 +282,10 @@ Public Class ENSubmitFT
                                 ByRef RegNumberPropName As String, _
                                 ByRef BatchNumberPropName As String, _
                                 ByRef credentialsOpt As String, _
-                                ByRef mUsername As String, _
-                                ByRef mPassword As String, _
-                                ByRef mWSDL As String, _
-                                ByRef mHostName As String, _
+                                ByRef username As String, _
+                                ByRef password As String, _
+                                ByRef wsdl As String, _
+                                ByRef hostName As String, _
                                 ByRef UpdateBatchMessage As String, _
                                 ByRef UpdateBatchPrompt As String, _
                                 ByRef ChangeStateName As String, _
@@ -300,10 +300,10 @@ Public Class ENSubmitFT
             RegNumberPropName = NonNull.NonNullString(.GetAttribute("reg_form_proplist_regnumber_prop"))
             BatchNumberPropName = NonNull.NonNullString(.GetAttribute("reg_form_proplist_batchnumber_prop"))
             credentialsOpt = NonNull.NonNullString(.GetAttribute("credentials_opt"))
-            mWSDL = NonNull.NonNullString(.GetAttribute("wsdl_path"))
-            mUsername = NonNull.NonNullString(.GetAttribute("username"))
-            mPassword = NonNull.NonNullString(.GetAttribute("password"))
-            mHostName = NonNull.NonNullString(.GetAttribute("cows_app_server_name"))
+            wsdl = NonNull.NonNullString(.GetAttribute("wsdl_path"))
+            username = NonNull.NonNullString(.GetAttribute("username"))
+            password = NonNull.NonNullString(.GetAttribute("password"))
+            hostName = NonNull.NonNullString(.GetAttribute("cows_app_server_name"))
             UpdateBatchMessage = NonNull.NonNullString(.GetAttribute("UpdateBatchMessage"))
             UpdateBatchPrompt = NonNull.NonNullString(.GetAttribute("UpdateBatchPrompt"))
             ChangeStateName = NonNull.NonNullString(.GetAttribute("ChangeStateName"))
@@ -532,20 +532,20 @@ Public Class ENSubmitFT
     ' mStrucData = "CDXML string with formatting information"
     ' mRegFieldValues String
     ' =========================================================================
-    Private Function BuildRegDBFieldStringForWebServPost(ByVal mSection As ISection, ByVal mSectionType As ISectionConfiguration, ByVal TempidPropName As String, ByVal RegNumberPropName As String, ByVal BatchNumberPropName As String) As String
+    Private Function BuildRegDBFieldStringForWebServPost(ByVal section As ISection, ByVal sectionType As ISectionConfiguration, ByVal TempidPropName As String, ByVal RegNumberPropName As String, ByVal BatchNumberPropName As String) As String
         Dim msDBFieldStr As String = ""
 
-        If Not mSection Is Nothing And Not mSectionType Is Nothing Then
+        If Not section Is Nothing And Not sectionType Is Nothing Then
 
 
-            For Each mfield As IField In mSectionType.Fields
+            For Each mfield As IField In sectionType.Fields
 
                 If TypeOf mfield.Tag Is ChemicalStructureField Then
                 ElseIf TypeOf mfield.Tag Is StyledTextField Then
-                    Dim styledText As StyledText = CType(mSection.SectionCells(mfield).Tag, StyledText)
+                    Dim styledText As StyledText = CType(section.SectionCells(mfield).Tag, StyledText)
                     msDBFieldStr = msDBFieldStr & mfield.Name & "=" & styledText.Text & "&"
                 ElseIf TypeOf mfield.Tag Is PropertyListField Then
-                    For Each userProp As PropertyInstance In CType(mSection.SectionCells(mfield), PropertyInstances)
+                    For Each userProp As PropertyInstance In CType(section.SectionCells(mfield), PropertyInstances)
                         If userProp.Name <> TempidPropName And userProp.Name <> RegNumberPropName And userProp.Name <> BatchNumberPropName Then
                             msDBFieldStr = msDBFieldStr & userProp.Name & "=" & userProp.Value & "&&"
                         End If
@@ -562,7 +562,7 @@ Public Class ENSubmitFT
         Return ""
     End Function
     '*****************************************************************************
-    Private Function DoValidation(ByVal mSection As ISection, ByVal mSectionType As ISectionType, ByVal sectionSetView As LanveTec.ENFramework.Client.ISectionSetView) As String
+    Private Function DoValidation(ByVal section As ISection, ByVal sectionType As ISectionType, ByVal sectionSetView As LanveTec.ENFramework.Client.ISectionSetView) As String
         '**************************************************************************************************************
         Dim msErrorString As String = ""
 
@@ -580,10 +580,10 @@ Public Class ENSubmitFT
                 propName = ary(1)
                 Dim mField As IField = Nothing
 
-                If mSectionType.Fields.TryGet(fieldName, mField) AndAlso TypeOf mField.Tag Is PropertyListField Then
+                If sectionType.Fields.TryGet(fieldName, mField) AndAlso TypeOf mField.Tag Is PropertyListField Then
 
 
-                    sectionCell = mSection.SectionCells(mField)
+                    sectionCell = section.SectionCells(mField)
 
                     If Not sectionCell Is Nothing Then
                         propertyListCell = CType(sectionCell.Tag, PropertyListCell)
@@ -695,7 +695,7 @@ Public Class ENSubmitFT
         End If
     End Function
     '**********************************************************************************
-    Public Function GetCmpdIDContIDBarcodeStringFromINVForm(ByRef mSection As ISection, ByRef TempidPropName As String, ByRef RegNumberPropName As String, ByRef BatchNumberPropName As String)
+    Public Function GetCmpdIDContIDBarcodeStringFromINVForm(ByRef section As ISection, ByRef TempidPropName As String, ByRef RegNumberPropName As String, ByRef BatchNumberPropName As String)
         '*****************************************************************************
 
         Dim msDBFieldStr As String = ""
@@ -712,10 +712,10 @@ Public Class ENSubmitFT
         Dim propertyListCell As PropertyListCell
 
 
-        For Each mField In mSection.SectionConfiguration.Fields
+        For Each mField In section.SectionConfiguration.Fields
 
             If TypeOf (mField.Tag) Is PropertyListField Then
-                sectionCell = mSection.SectionCells(mField)
+                sectionCell = section.SectionCells(mField)
                 propertyListCell = CType(sectionCell.Tag, PropertyListCell)
 
                 For Each propertyInstance In propertyListCell.PropertyInstances
@@ -737,7 +737,7 @@ Public Class ENSubmitFT
                 Next
             ElseIf TypeOf (mField.Tag) Is TableField Then
                 If mField.Name = "Salt" Then
-                    tableSectionCell = CType(mSection.SectionCells(mField).Tag, TableSectionCell)
+                    tableSectionCell = CType(section.SectionCells(mField).Tag, TableSectionCell)
                     If Not tableSectionCell Is Nothing Then
                         For Each tableProperty In tableSectionCell.TableProperties
                             If tableSectionCell.Rows.Count = 1 Then
@@ -752,7 +752,7 @@ Public Class ENSubmitFT
                         Next
                     End If
                 ElseIf mField.Name = "Solvate" Then
-                    tableSectionCell1 = CType(mSection.SectionCells(mField).Tag, TableSectionCell)
+                    tableSectionCell1 = CType(section.SectionCells(mField).Tag, TableSectionCell)
                     If Not tableSectionCell1 Is Nothing Then
                         For Each tableProperty In tableSectionCell1.TableProperties
                             If tableSectionCell1.Rows.Count = 1 Then
@@ -777,7 +777,7 @@ Public Class ENSubmitFT
     End Function
 
     '*****************************************************************************
-    Public Function GetFieldValuesStringFromRegForm(ByRef mSection As ISection, ByRef TempidPropName As String, ByRef RegNumberPropName As String, ByRef BatchNumberPropName As String)
+    Public Function GetFieldValuesStringFromRegForm(ByRef section As ISection, ByRef TempidPropName As String, ByRef RegNumberPropName As String, ByRef BatchNumberPropName As String)
         '*****************************************************************************
 
         Dim mRegFieldValues As String = String.Empty
@@ -800,12 +800,12 @@ Public Class ENSubmitFT
         Dim tableProperty, tableProperty1 As TableProperty
         Dim styledText As StyledText
 
-        For Each mField In mSection.SectionConfiguration.Fields
+        For Each mField In section.SectionConfiguration.Fields
 
             If TypeOf (mField.Tag) Is PropertyListField Then
 
 
-                propertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
+                propertyListCell = CType(section.SectionCells(mField).Tag, PropertyListCell)
                 For Each propertyInstance In propertyListCell.PropertyInstances
                     If Not propertyInstance.Value Is Nothing And Not String.IsNullOrEmpty(propertyInstance.Value) Then
                         If Not propertyInstance.Name = RegNumberPropName And Not propertyInstance.Name = TempidPropName Then
@@ -849,7 +849,7 @@ Public Class ENSubmitFT
 
             ElseIf TypeOf (mField.Tag) Is TableField Then
                 If mField.Name = "Salt" Then
-                    tableSectionCell = CType(mSection.SectionCells(mField).Tag, TableSectionCell)
+                    tableSectionCell = CType(section.SectionCells(mField).Tag, TableSectionCell)
                     If Not tableSectionCell Is Nothing Then
                         For Each tableProperty In tableSectionCell.TableProperties
                             If tableSectionCell.Rows.Count = 1 Then
@@ -864,7 +864,7 @@ Public Class ENSubmitFT
                         Next
                     End If
                 ElseIf mField.Name = "Solvate" Then
-                    tableSectionCell1 = CType(mSection.SectionCells(mField).Tag, TableSectionCell)
+                    tableSectionCell1 = CType(section.SectionCells(mField).Tag, TableSectionCell)
                     If Not tableSectionCell1 Is Nothing Then
                         For Each tableProperty1 In tableSectionCell1.TableProperties
                             If tableSectionCell1.Rows.Count = 1 Then
@@ -880,7 +880,7 @@ Public Class ENSubmitFT
                     End If
                 End If
             ElseIf TypeOf (mField.Tag) Is StyledTextField Then
-                styledText = CType(mSection.SectionCells(mField).Tag, StyledText)
+                styledText = CType(section.SectionCells(mField).Tag, StyledText)
                 If Not styledText Is Nothing AndAlso Not styledText.Text Is Nothing AndAlso styledText.Text.Length > 0 Then
 
                     For x = 0 To UBound(mRegMappings)
@@ -930,7 +930,7 @@ Public Class ENSubmitFT
 
     End Function
 
-    Public Function DoQuantityValidation(ByVal mSection As ISection) As Boolean
+    Public Function DoQuantityValidation(ByVal section As ISection) As Boolean
         'Verify if the quantity requested is within the quantity available
         Dim quantityRequired As Double
         Dim quantityAvailable As Double
@@ -938,10 +938,10 @@ Public Class ENSubmitFT
         Dim x As Integer
         Dim mField As IField
 
-        For Each mField In mSection.SectionConfiguration.Fields
+        For Each mField In section.SectionConfiguration.Fields
 
             If TypeOf mField.Tag Is PropertyListField Then
-                Dim propertyListCell As PropertyListCell = CType(mSection.SectionCells(mField).Tag, PropertyListCell)
+                Dim propertyListCell As PropertyListCell = CType(section.SectionCells(mField).Tag, PropertyListCell)
                 Dim propertyInstance As PropertyInstance
 
                 For Each propertyInstance In propertyListCell.PropertyInstances
@@ -1138,7 +1138,7 @@ Public Class ENSubmitFT
     End Sub
 
     Public Sub GetIsEnabled(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs) Implements IENCommand.GetIsEnabled
-        Dim mUserGroup As String
+        Dim userGroup As String
         If CType(sender, LanveTec.ENFramework.Client.ISectionSetView).SelectedSection Is Nothing Then Return
         mSectionSetView = CType(sender, LanveTec.ENFramework.Client.ISectionSetView)
         mSection = mSectionSetView.SelectedSection
@@ -1146,20 +1146,20 @@ Public Class ENSubmitFT
 
 
         Dim collection As ENFramework.ICollection
-        Dim mChangeStateName As String
+        Dim changeStateName As String
         Dim isEnabled As Boolean = False
         Dim ConfigureXmlElement As System.Xml.XmlElement = Me.ConfigXmlElement()
-        mUserGroup = NonNull.NonNullString(ConfigureXmlElement.GetAttribute("UserGroup"))
-        mChangeStateName = NonNull.NonNullString(ConfigureXmlElement.GetAttribute("ChangeStateName"))
+        userGroup = NonNull.NonNullString(ConfigureXmlElement.GetAttribute("UserGroup"))
+        changeStateName = NonNull.NonNullString(ConfigureXmlElement.GetAttribute("ChangeStateName"))
         ConfigureXmlElement = Nothing
         'Check to see if the user is logged in and the appropriate Home Collection is set.
         If Not CType(CType(Host, ENFramework.IENConfigurationObject).Connection, LanveTec.ENFramework.Client.ENCConnection).IsConnected Then
             isEnabled = False
-        ElseIf Len(mChangeStateName) > 0 Then
+        ElseIf Len(changeStateName) > 0 Then
             Dim refCollection As ENFramework.ICollection = CType(Host, ENFramework.IENConfigurationObject).Connection.LoggedInUserHomeCollection
             For Each collRef As ENFramework.IReference In refCollection.Parents
                 collection = collRef.Container
-                If collection.CollectionType.Name = "User Group" AndAlso collection.Name = mUserGroup Then
+                If collection.CollectionType.Name = "User Group" AndAlso collection.Name = userGroup Then
                     isEnabled = True
                     Exit For
                 End If
@@ -1168,8 +1168,8 @@ Public Class ENSubmitFT
         If TypeOf mSectionSetView.SectionSet.Collection Is ENFramework.ISectionType Or TypeOf mSectionSetView.SectionSet.Collection Is ENFramework.ICollectionType Then
             isEnabled = False
         Else
-            If Len(mChangeStateName) > 0 Then
-                If mSectionSetView.ConnectionView.SelectedCollection.State.Name = mChangeStateName Then
+            If Len(changeStateName) > 0 Then
+                If mSectionSetView.ConnectionView.SelectedCollection.State.Name = changeStateName Then
                     isEnabled = False
                 End If
             Else
